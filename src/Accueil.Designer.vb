@@ -1,0 +1,63 @@
+Partial Class Accueil
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents TextTotSAU As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents ButtonAnSuiv As System.Windows.Forms.Button
+    Friend WithEvents TextCampagne As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonAnPrec As System.Windows.Forms.Button
+    Friend WithEvents MenuParc As System.Windows.Forms.MenuItem
+    Friend WithEvents TextTotSAUE As System.Windows.Forms.TextBox
+    Friend WithEvents LeSIP As Microsoft.WindowsCE.Forms.InputPanel
+    Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuParcTout As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuEnrHerb As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuCons As System.Windows.Forms.MenuItem
+    Friend WithEvents ListCourParc As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader5 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader6 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader7 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader8 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader9 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ListHisto As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader20 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader21 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader22 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader23 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader24 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader25 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader26 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ListParc As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader10 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader11 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader12 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader13 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader14 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader15 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader16 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader17 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader18 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents MenuConsHerb As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem2 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuConsHistoGen As System.Windows.Forms.MenuItem
+    Friend WithEvents PanelEnr As System.Windows.Forms.Panel
+    Friend WithEvents TexEnrtNoProd As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonAnnulEnrProd As System.Windows.Forms.Button
+    Friend WithEvents ButtonEnr As System.Windows.Forms.Button
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents LabelEnrQteTot As System.Windows.Forms.Label
+    Friend WithEvents LabelEnrQteHa As System.Windows.Forms.Label
+    Friend WithEvents TextEnrObs As System.Windows.Forms.TextBox
+    Friend WithEvents TextEnrQteTot As System.Windows.Forms.TextBox
+    Friend WithEvents TextEnrQteHa As System.Windows.Forms.TextBox
+    Friend WithEvents DateTimePicker As System.Windows.Forms.DateTimePicker
+    Friend WithEvents MenuRotation As System.Windows.Forms.MenuItem
+    Friend WithEvents PanelListe As System.Windows.Forms.Panel
+    Friend WithEvents ListProduit As System.Windows.Forms.ListView
+
+End Class
