@@ -529,6 +529,12 @@ Erreur:
             Exit Sub
         End If
 
+        ' The plan's line is recorded as an Engrais application; its N/P/K are already per ha.
+        ProdActe = "Engrais     "
+        Histo = 21
+        BaseN = 0
+        BaseP = 0
+        BaseK = 0
         Dim oPlan As New FertilPlan
         oPlan.Show()
     End Sub
@@ -606,10 +612,23 @@ Erreur:
     End Sub
 
     ''' <summary>
-    ''' This nested type hides System.IO.StreamReader within Accueil, which is why readers here use
-    ''' the full name.
+    ''' The reader that Accueil's files name StreamReader: it opens a file with the given encoding
+    ''' and reads it whole. It hides System.IO.StreamReader within Accueil.
     ''' </summary>
     Public Class StreamReader
         Inherits System.IO.TextReader
+        Private Lecteur As System.IO.StreamReader
+
+        Public Sub New(ByVal Chemin As String, ByVal Codage As System.Text.Encoding)
+            Lecteur = New System.IO.StreamReader(Chemin, Codage)
+        End Sub
+
+        Public Overrides Function ReadToEnd() As String
+            Return Lecteur.ReadToEnd()
+        End Function
+
+        Public Overrides Sub Close()
+            Lecteur.Close()
+        End Sub
     End Class
 End Class

@@ -23,7 +23,7 @@ Partial Class Plan
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Plan))
         Me.mainMenu1 = New System.Windows.Forms.MainMenu()
         Me.OpenFileDialogImages = New System.Windows.Forms.OpenFileDialog()
-        Me.DataGrid2 = New System.Windows.Forms.DataGrid()
+        Me.DataGrid2 = New DataGridPlan()
         Me.ListBox2 = New System.Windows.Forms.ListBox()
         Me.ListViewBTI = New System.Windows.Forms.ListView()
         Me.LabelCouleur = New System.Windows.Forms.Label()
@@ -167,6 +167,7 @@ Partial Class Plan
         Me.ToolBar.Buttons.Add(Me.ToolBarButton3)
         Me.ToolBar.Buttons.Add(Me.ToolBarButton4)
         Me.ToolBar.ImageList = Me.ImageList
+        Me.ToolBar.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.ToolBar.Name = "ToolBar"
         '
         'ToolBarButton1
@@ -207,7 +208,7 @@ Partial Class Plan
 
     End Sub
     Friend WithEvents OpenFileDialogImages As System.Windows.Forms.OpenFileDialog
-    Friend WithEvents DataGrid2 As System.Windows.Forms.DataGrid
+    Friend WithEvents DataGrid2 As DataGridPlan
     Friend WithEvents ListBox2 As System.Windows.Forms.ListBox
     Friend WithEvents ListViewBTI As System.Windows.Forms.ListView
     Friend WithEvents LabelCouleur As System.Windows.Forms.Label
