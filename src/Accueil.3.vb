@@ -38,17 +38,18 @@ Partial Public Class Accueil
         ' Création du répertoire EnCours pour les opérations temporaires.
         ' Il faut toujours supprimer les éléments de EnCours après utilisation.
         Chemin = "My Documents\PelleTro\EnCours"
-        ' CreateDirectory leaves an existing folder and its contents in place.
-        dir0 = Directory.CreateDirectory(Chemin)
+        ' CreateDirectory leaves an existing folder and its contents in place; it takes the system's
+        ' separator, since Mono maps no backslash there.
+        dir0 = Directory.CreateDirectory(Replace(Chemin, "\", Path.DirectorySeparatorChar))
         ' Création du répertoire Histo pour stocker les parcelles avec enregistrement (pour transmission).
         Chemin = "My Documents\PelleTro\Histo"
-        dir0 = Directory.CreateDirectory(Chemin)
+        dir0 = Directory.CreateDirectory(Replace(Chemin, "\", Path.DirectorySeparatorChar))
         ' Création du répertoire Prop pour stocker le fichiers de propriétes.
         Chemin = "My Documents\PelleTro\Prop"
-        dir0 = Directory.CreateDirectory(Chemin)
+        dir0 = Directory.CreateDirectory(Replace(Chemin, "\", Path.DirectorySeparatorChar))
         ' ImText must exist before the writer below opens its file.
         Chemin = "My Documents\PelleTro\ImText"
-        dir0 = Directory.CreateDirectory(Chemin)
+        dir0 = Directory.CreateDirectory(Replace(Chemin, "\", Path.DirectorySeparatorChar))
         ' Enregistrement dans le fichier ListCourImage pour gérer les Images.
         Dim MonStream2 As New StreamWriter("My Documents\PelleTro\ImText\ListCourImages.txt", False,
                                            System.Text.Encoding.UTF8)
