@@ -463,7 +463,7 @@ L1:
         Fichier = "My Documents\PelleTro\Histo\Histo.txt"
 
         If Histo >= 200 Then
-            Fichier = "My Documents\PelleTro\Encours\Journal.txt"
+            Fichier = "My Documents\PelleTro\EnCours\Journal.txt"
         End If
 
         On Error GoTo L2
