@@ -449,10 +449,10 @@ Public Class Plan
         TextBox2.BringToFront()
         NomFichierBTI = ""
         Dim Ind As Integer
-        Dim Lig As Integer = 1
+        Dim Lig As Integer = 0
         ' The tapped button is found only by its place in Me.Controls. BringToFront puts each new
         ' button at the front of Me.Controls, so this loop walks ListViewBTI from its newest
-        ' entry, pairing it with index 2, the next newest with 3, and so on. Panel2.BringToFront
+        ' entry, pairing it with index 1, the next newest with 2, and so on. Panel2.BringToFront
         ' above also moves a control to the front before the index is read, so changing which
         ' controls are brought to the front, or in what order, changes the pairing.
         Dim LigneParcelle As Integer = Me.Controls.IndexOf(CType(sender, Control))
