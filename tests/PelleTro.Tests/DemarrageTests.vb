@@ -1,6 +1,27 @@
 Public Class DemarrageTests
 
     <Fact>
+    Public Sub Job1_LaPremiereUtilisationInitialiseLAppareil()
+        Using Appareil As New Appareil("GalreNia")
+            Directory.Delete(Appareil.Chemin(""), True)
+            Appareil.Repondre("OK")
+            Dim Accueil = PelleTro.My.MyProject.Forms.Accueil
+            ' The window closes itself during its Load; Mono's Show may then fail on the closed window.
+            Try
+                Accueil.Show()
+            Catch ex As NullReferenceException
+            End Try
+            Assert.StartsWith("Client", File.ReadAllText(Path.Combine(Appareil.Racine, "Program Files", "PelleTroInst", "Init.txt")).TrimStart(ChrW(&HFEFF)))
+            For Each Dossier In {"EnCours", "Histo", "Prop", "ImText"}
+                Assert.True(Directory.Exists(Appareil.Chemin(Dossier)), Dossier)
+            Next
+            Assert.Equal("0", Appareil.Lire("ImText\ListCourImages.txt").Trim())
+            Assert.Contains("Le logiciel a été initialisé", Appareil.Messages.Single())
+            Assert.False(Accueil.Visible)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Job2_LeDemarrageLitLaCampagneEtLesParcellesEnCours()
         Using Appareil As New Appareil()
             Appareil.Ecrire("EnCours\Image.txt", "N|" & vbCrLf)
@@ -12,6 +33,39 @@ Public Class DemarrageTests
             Assert.Equal("20.75", Accueil.TextTotSAU.Text)
             Assert.Equal("20.00", Accueil.TextTotSAUE.Text)
             Assert.True(Accueil.MenuEnr.Enabled)
+        End Using
+    End Sub
+
+    ''' <summary>Waits for a stand-in, started by the program, to write its log in the device root.</summary>
+    Private Shared Function AttendreJournal(ByVal Appareil As Appareil, ByVal Nom As String) As String
+        Dim Fichier As String = Path.Combine(Appareil.Racine, Nom)
+        For Essai = 1 To 100
+            If File.Exists(Fichier) Then Return File.ReadAllText(Fichier)
+            Threading.Thread.Sleep(100)
+        Next
+        Return ""
+    End Function
+
+    <Fact>
+    Public Sub Job11_LaCartographieRecoitLaCampagneAffichee()
+        Using Appareil As New Appareil()
+            Appareil.Ecrire("EnCours\Image.txt", "N|" & vbCrLf)
+            Dim Accueil = Appareil.Accueil()
+            Accueil.ButtonAnPrec.PerformClick()
+            Accueil.MenuParcCarto.PerformClick()
+            Assert.StartsWith("2025", Appareil.Lire("EnCours\Campagne.txt").TrimStart(ChrW(&HFEFF)))
+            Assert.Contains("campagne 2025", AttendreJournal(Appareil, "Carto.log"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Job17_LAideOuvreLeManuelDansLeNavigateur()
+        Using Appareil As New Appareil()
+            Appareil.Ecrire("EnCours\Image.txt", "N|" & vbCrLf)
+            Appareil.Accueil().MenuAide.PerformClick()
+            Dim Journal As String = AttendreJournal(Appareil, "iexplore.log")
+            Assert.Contains("Program Files/PelleTroInst/Manuel_TELSARA_Mobile.htm", Journal)
+            Assert.Contains("Manuel d'utilisation", Journal)
         End Using
     End Sub
 
