@@ -41,6 +41,12 @@ Public Class Appareil
         ' (a link that ln makes, since MONO_IOMAP would map the name's backslashes).
         Process.Start(New ProcessStartInfo("ln", "-s ""My Documents/PelleTro/Plan1.jpg"" ""\My Documents\PelleTro\Plan1.jpg""") With {.WorkingDirectory = Racine, .UseShellExecute = False}).WaitForExit()
         Environment.CurrentDirectory = Racine
+        ' A new start of the program: its module's values start empty.
+        PelleTro.Module1.TotSAU = 0
+        PelleTro.Module1.TotSAUE = 0
+        PelleTro.Module1.Campagne = 0
+        PelleTro.Module1.Ilot = False
+        PelleTro.Module1.AdresseImage = Nothing
     End Sub
 
     Private Shared Sub CopierDossier(ByVal Source As String, ByVal Cible As String)
@@ -98,6 +104,14 @@ Public Class Appareil
     Public Shared Sub Declencher(ByVal Cible As Object, ByVal Methode As String, ByVal Argument As EventArgs)
         Dim Info = Cible.GetType().GetMethod(Methode, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, New Type() {Argument.GetType()}, Nothing)
         Info.Invoke(Cible, New Object() {Argument})
+    End Sub
+
+    ''' <summary>A tap on one row of a list: that row alone is selected.</summary>
+    Public Shared Sub Choisir(ByVal Liste As ListView, ByVal Texte As String)
+        Liste.SelectedItems.Clear()
+        For Each Ligne As ListViewItem In Liste.Items
+            If Ligne.Text = Texte Then Ligne.Selected = True : Exit For
+        Next
     End Sub
 
     ''' <summary>A click on a list's column header.</summary>
