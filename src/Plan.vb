@@ -49,7 +49,6 @@ Public Class Plan
         Loupe = False
         Pass = 0
         Ilot = False
-        TotSAU = 0
         CultureEnCours = ""
         CoulCulture = ""
         LigneCulture = 0
@@ -612,9 +611,9 @@ L1:
                         Next Lig2
                         Dim Ajout As New ListViewItem
                         Ajout.Text = Accueil.ListParc.Items(Lig1).SubItems(0).Text
-                        ' Sub-items 1 to 8 are copied, leaving out the parcel type at 9. SAU (4)
-                        ' and SAUE (5) are added to running totals that are not reset here.
-                        For Lig2 = 1 To 8
+                        ' Sub-items 1 to 9 are copied, as a row of the current list holds ten. SAU
+                        ' (4) and SAUE (5) are added to running totals that are not reset here.
+                        For Lig2 = 1 To 9
                             Ajout.SubItems.Add(Accueil.ListParc.Items(Lig1).SubItems(Lig2).Text)
                             If Lig2 = 4 Then
                                 TotSAU = TotSAU + Val(Accueil.ListParc.Items(Lig1).SubItems(Lig2).Text)
@@ -659,6 +658,8 @@ L0:
 
     Private Sub Button2Remplace_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2Remplace.Click
         Accueil.ListCourParc.Items.Clear()
+        TotSAU = 0
+        TotSAUE = 0
         Call AjoutListCourParc()
         TextBox2.Text = ""
         Panel2.Visible = False
