@@ -76,6 +76,7 @@ Public Class Appareil
     Public Function Accueil() As PelleTro.Accueil
         Dim Fenetre = PelleTro.My.MyProject.Forms.Accueil
         If Not Fenetre.Visible Then Fenetre.Show()
+        If Erreur IsNot Nothing Then Throw New Exception("Dans la fenêtre modale", Erreur)
         Return Fenetre
     End Function
 
@@ -85,6 +86,30 @@ Public Class Appareil
             Reponses.Enqueue(Bouton)
         Next
         Minuterie.Start()
+    End Sub
+
+    Private WithEvents Attente As New Timer With {.Interval = 100}
+    Private Action As Action
+
+    ''' <summary>Runs an action once the program waits in a modal window (a dialog that it shows).</summary>
+    Public Sub Pendant(ByVal Quoi As Action)
+        Action = Quoi
+        Attente.Start()
+    End Sub
+
+    Private Erreur As Exception
+
+    Private Sub Attente_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Attente.Tick
+        Attente.Stop()
+        Try
+            Action()
+        Catch ex As Exception
+            ' A failure inside the dialog closes it and comes back to the test.
+            Erreur = ex
+            For Each Fenetre As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
+                If Fenetre.Modal Then Fenetre.Close()
+            Next
+        End Try
     End Sub
 
     Private Sub Minuterie_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Minuterie.Tick
@@ -121,6 +146,7 @@ Public Class Appareil
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Minuterie.Stop()
+        Attente.Stop()
         For Each Fenetre As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
             Fenetre.Dispose()
         Next

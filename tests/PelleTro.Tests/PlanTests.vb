@@ -1,0 +1,83 @@
+Imports System.Drawing
+
+Public Class PlanTests
+
+    Private Shared Function Boutons(ByVal Plan As PelleTro.Plan) As List(Of Button)
+        Return Plan.Controls.OfType(Of Button)().Where(Function(b) b IsNot Plan.BTI).ToList()
+    End Function
+
+    Private Shared Sub ClicBarre(ByVal Plan As PelleTro.Plan, ByVal Bouton As ToolBarButton)
+        Appareil.Declencher(Plan.ToolBar, "OnButtonClick", New ToolBarButtonClickEventArgs(Bouton))
+    End Sub
+
+    <Fact>
+    Public Sub Job10_ImageTxtOuvreLePlanAuDemarrage()
+        Using Appareil As New Appareil()
+            Dim Vu As Boolean = False
+            Appareil.Pendant(
+                Sub()
+                    Dim Plan = PelleTro.My.MyProject.Forms.Plan
+                    Vu = Plan.Visible
+                    Assert.Equal("\My Documents\PelleTro\Plan1.jpg", PelleTro.Module1.AdresseImage)
+                    Dim Places = Boutons(Plan).Select(Function(b) b.Text & "@" & b.Left & "," & b.Top).OrderBy(Function(t) t)
+                    Assert.Equal({"001@130,45", "001@25,45", "002@130,135", "002@25,135"}, Places)
+                    ' Inside the outline of Maïs grain (colour 09), beside its button.
+                    Plan.Refresh()
+                    Application.DoEvents()
+                    Using Ecran As New Bitmap(1, 1)
+                        Using Dessin = Graphics.FromImage(Ecran)
+                            Dessin.CopyFromScreen(Plan.DataGrid2.PointToScreen(New Point(210, 190)), Point.Empty, New Size(1, 1))
+                        End Using
+                        Assert.Equal(Color.DeepSkyBlue.ToArgb(), Ecran.GetPixel(0, 0).ToArgb())
+                    End Using
+                    ClicBarre(Plan, Plan.ToolBarButton1)
+                End Sub)
+            Dim Accueil = Appareil.Accueil()
+            Assert.True(Vu)
+            Assert.True(Accueil.Visible)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Job9_LeBoutonDUneParcelleMontreSonIlotAjouterEtRemplacerLeMettentEnListe()
+        Using Appareil As New Appareil()
+            Dim Ilot As String = "", Ajout As String(), Remplace As String() = Nothing
+            Appareil.Pendant(
+                Sub()
+                    Dim Plan = PelleTro.My.MyProject.Forms.Plan
+                    Dim Accueil = PelleTro.My.MyProject.Forms.Accueil
+                    For Each Parcelle In Boutons(Plan).OrderBy(Function(b) b.Top * 1000 + b.Left)
+                        Parcelle.PerformClick()
+                        Ilot &= Plan.Label2.Text & ":" & Plan.TextBox2.Text.Replace(vbCrLf, ";")
+                    Next
+                    Boutons(Plan).Single(Function(b) b.Left = 25 And b.Top = 135).PerformClick()
+                    Plan.Button2Ajout.PerformClick()
+                    Assert.False(Plan.Panel2.Visible)
+                    Ajout = {Accueil.TextTotSAU.Text, Accueil.TextTotSAUE.Text}
+                    Boutons(Plan).Single(Function(b) b.Left = 130 And b.Top = 45).PerformClick()
+                    Plan.Button2Remplace.PerformClick()
+                    Remplace = {Accueil.TextTotSAU.Text, Accueil.TextTotSAUE.Text, Accueil.ListCourParc.Items.Count.ToString()}
+                    Plan.Button2Ajout.PerformClick()
+                    Boutons(Plan).Single(Function(b) b.Left = 25 And b.Top = 135).PerformClick()
+                    Plan.Button2Ajout.PerformClick()
+                    Appareil.Repondre("Yes", "Yes")
+                    ClicBarre(Plan, Plan.ToolBarButton3)
+                    Assert.StartsWith("O|\My Documents\PelleTro\Plan1.jpg", Appareil.Lire("EnCours\Image.txt").TrimStart(ChrW(&HFEFF)))
+                    ClicBarre(Plan, Plan.ToolBarButton4)
+                    Assert.StartsWith("N|", Appareil.Lire("EnCours\Image.txt").TrimStart(ChrW(&HFEFF)))
+                    ClicBarre(Plan, Plan.ToolBarButton1)
+                End Sub)
+            Dim Accueil2 = Appareil.Accueil()
+            Dim Iles = "Ilôt 001  Les Grands Champs;Ilôt 001  La Noue;Ilôt 001  Les Grands Champs;"
+            Assert.Equal("Blé tendre d'hiver:" & Iles & "Orge d'hiver:" & Iles &
+                         "Colza:Ilôt 002  Le Moulin;Ilôt 002  Le Pré Haut;Maïs grain:Ilôt 002  Le Moulin;Ilôt 002  Le Pré Haut;", Ilot)
+            Assert.Equal({"36.75", "35.90"}, Ajout)
+            Assert.Equal({"20.75", "20.00", "2"}, Remplace)
+            ' The rows that Plan added are whole: deactivating the window keeps them.
+            Appareil.Declencher(Accueil2, "OnDeactivate", EventArgs.Empty)
+            Assert.True(Accueil2.Visible)
+            Assert.Equal(4, Appareil.Lire("EnCours\CourParc.txt").Split(ChrW(13)).Count(Function(l) l.Contains("|2026|")))
+        End Using
+    End Sub
+
+End Class
