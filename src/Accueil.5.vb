@@ -488,16 +488,16 @@ Erreur:
             End If
         Else
             TotHa = Val(TextEnrQteHa.Text)
-            Min = Val(Mid(TextEnrQteHa.Text, 3, 2))
+            Min = Val(Mid(TextEnrQteHa.Text, 4, 2))
             ' Working time per hectare is turned into minutes, multiplied by the hectares in
             ' TextEnrHa, then split back into hours and minutes.
             TotHa = TotHa * 60 + Min
             Tot = (TotHa * Val(TextEnrHa.Text))
-            ' For example, 90 min/ha × 3 ha = 270 min, shown as "04 : 30". Assigning the Double
+            ' For example, 90 min/ha × 3 ha = 270 min, shown as "04:30". Assigning the Double
             ' product to an Integer rounds it to whole minutes.
             Min = Tot Mod 60
             Heu = (Tot - Min) / 60
-            TextEnrQteTot.Text = Format(Heu, "00") + " : " + Format(Min, "00")
+            TextEnrQteTot.Text = Format(Heu, "00") + ":" + Format(Min, "00")
         End If
         TextEnrQteHa.ForeColor = Color.Black
         TextEnrQteHa.BackColor = Color.White
@@ -590,14 +590,14 @@ Erreur:
             End If
         Else
             TotHa = Val(TextEnrQteTot.Text)
-            Min = Val(Mid(TextEnrQteTot.Text, 3, 2))
+            Min = Val(Mid(TextEnrQteTot.Text, 4, 2))
             TotHa = TotHa * 60 + Min
             ' Total minutes are divided by the hectares and rounded to whole minutes, for example
-            ' 270 / 3 = 90, shown as "01 : 30".
+            ' 270 / 3 = 90, shown as "01:30".
             Tot = (TotHa / Val(TextEnrHa.Text))
             Min = Tot Mod 60
             Heu = (Tot - Min) / 60
-            TextEnrQteHa.Text = Format(Heu, "00") + " : " + Format(Min, "00")
+            TextEnrQteHa.Text = Format(Heu, "00") + ":" + Format(Min, "00")
         End If
         TextEnrQteTot.ForeColor = Color.Black
         TextEnrQteTot.BackColor = Color.White
