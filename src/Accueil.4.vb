@@ -361,7 +361,7 @@ Partial Public Class Accueil
 
                 StrTransit1 = RepetNo & "|" & DateTrans & "|" & Parcelle & "|" & ProdEnrg & "|" & _
                     NomProduit & "|" & QteHa & "|" & QteTotale & "|" & _
-                    TextEnrN.Text & "|" & TextEnrP.Text & "|" & TextEnrK.Text & "|" & Obser
+                    TextEnrN.Text & "|" & TextEnrP.Text & "|" & TextEnrK.Text & "|" & Obser & vbNewLine
 
             End If
 
@@ -384,7 +384,9 @@ Partial Public Class Accueil
         Doses = "My Documents\PelleTro\EnCours\Journal.txt"
 
         ' This is the same CR count as above, on Journal.txt. The journal's own numbers continue
-        ' from it.
+        ' from it; a journal not yet written counts none.
+        StrTransit = ""
+        StrTransit1 = ""
         Dim sr2 As StreamReader = New StreamReader(Doses, System.Text.Encoding.Default)
         StrTransit = sr2.ReadToEnd()
         StrTransit = Trim(StrTransit)
