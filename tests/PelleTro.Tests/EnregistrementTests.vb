@@ -1,6 +1,6 @@
 Public Class EnregistrementTests
 
-    Private Shared Function SansPlan() As Appareil
+    Friend Shared Function SansPlan() As Appareil
         Dim Appareil As New Appareil()
         Appareil.Ecrire("EnCours\Image.txt", "N|" & vbCrLf)
         Return Appareil
@@ -13,7 +13,7 @@ Public Class EnregistrementTests
     End Sub
 
     ''' <summary>Enregistrer > Menu, the product chosen, a quantity per ha typed (if any), then OK.</summary>
-    Private Shared Sub Enregistrer(ByVal Accueil As PelleTro.Accueil, ByVal Menu As MenuItem, ByVal Produit As String, ByVal QteHa As String)
+    Friend Shared Sub Enregistrer(ByVal Accueil As PelleTro.Accueil, ByVal Menu As MenuItem, ByVal Produit As String, ByVal QteHa As String)
         Menu.PerformClick()
         Appareil.Choisir(Accueil.ListProduit, Produit)
         If QteHa IsNot Nothing Then Saisir(Accueil.TextEnrQteHa, QteHa)
