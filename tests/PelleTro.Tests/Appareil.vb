@@ -49,6 +49,13 @@ Public Class Appareil
         PelleTro.Module1.AdresseImage = Nothing
     End Sub
 
+    ''' <summary>A device folder whose window opens without the plan.</summary>
+    Public Shared Function SansPlan() As Appareil
+        Dim Appareil As New Appareil()
+        Appareil.Ecrire("EnCours\Image.txt", "N|" & vbCrLf)
+        Return Appareil
+    End Function
+
     Private Shared Sub CopierDossier(ByVal Source As String, ByVal Cible As String)
         Directory.CreateDirectory(Cible)
         For Each Fichier In Directory.GetFiles(Source)

@@ -6,7 +6,7 @@ Public Class ConsultationTests
 
     <Fact>
     Public Sub Job14_LHistoriqueGeneralEtLesRecentsSeFiltrentParActivite()
-        Using Appareil = EnregistrementTests.SansPlan()
+        Using Appareil = Tests.Appareil.SansPlan()
             Dim Accueil = Appareil.Accueil()
             Accueil.MenuConsHistoGen.PerformClick()
             Assert.True(Accueil.ListHisto.Visible)
@@ -30,7 +30,7 @@ Public Class ConsultationTests
 
     <Fact>
     Public Sub Job14_ParcellesEnCoursEtCampagneEnCoursFiltrentLHistorique()
-        Using Appareil = EnregistrementTests.SansPlan()
+        Using Appareil = Tests.Appareil.SansPlan()
             Dim Accueil = Appareil.Accueil()
             Accueil.MenuConsCourParc.PerformClick()
             Accueil.MenuConsHistoGen.PerformClick()
@@ -47,7 +47,7 @@ Public Class ConsultationTests
 
     <Fact>
     Public Sub Job15_ChaqueGenreDeFicheDeLHistoriqueSeMontreEnDetail()
-        Using Appareil = EnregistrementTests.SansPlan()
+        Using Appareil = Tests.Appareil.SansPlan()
             Dim Accueil = Appareil.Accueil()
             Accueil.MenuConsHistoGen.PerformClick()
             Appareil.Choisir(Accueil.ListHisto, "00001")
@@ -73,7 +73,7 @@ Public Class ConsultationTests
 
     <Fact>
     Public Sub Job15_UneFicheRecenteSeMontreAvecLesValeursSaisies()
-        Using Appareil = EnregistrementTests.SansPlan()
+        Using Appareil = Tests.Appareil.SansPlan()
             Dim Accueil = Appareil.Accueil()
             EnregistrementTests.Enregistrer(Accueil, Accueil.MenuEnrInter, "001", Nothing)
             EnregistrementTests.Enregistrer(Accueil, Accueil.MenuEnrEngrais, "002", "200")

@@ -23,8 +23,7 @@ Public Class DemarrageTests
 
     <Fact>
     Public Sub Job2_LeDemarrageLitLaCampagneEtLesParcellesEnCours()
-        Using Appareil As New Appareil()
-            Appareil.Ecrire("EnCours\Image.txt", "N|" & vbCrLf)
+        Using Appareil = Tests.Appareil.SansPlan()
             Dim Accueil = Appareil.Accueil()
             Assert.Equal("2026", Accueil.TextCampagne.Text)
             Assert.Equal(2, Accueil.ListCourParc.Items.Count)
@@ -48,8 +47,7 @@ Public Class DemarrageTests
 
     <Fact>
     Public Sub Job11_LaCartographieRecoitLaCampagneAffichee()
-        Using Appareil As New Appareil()
-            Appareil.Ecrire("EnCours\Image.txt", "N|" & vbCrLf)
+        Using Appareil = Tests.Appareil.SansPlan()
             Dim Accueil = Appareil.Accueil()
             Accueil.ButtonAnPrec.PerformClick()
             Accueil.MenuParcCarto.PerformClick()
@@ -60,8 +58,7 @@ Public Class DemarrageTests
 
     <Fact>
     Public Sub Job17_LAideOuvreLeManuelDansLeNavigateur()
-        Using Appareil As New Appareil()
-            Appareil.Ecrire("EnCours\Image.txt", "N|" & vbCrLf)
+        Using Appareil = Tests.Appareil.SansPlan()
             Appareil.Accueil().MenuAide.PerformClick()
             Dim Journal As String = AttendreJournal(Appareil, "iexplore.log")
             Assert.Contains("Program Files/PelleTroInst/Manuel_TELSARA_Mobile.htm", Journal)

@@ -1,11 +1,5 @@
 Public Class EnregistrementTests
 
-    Friend Shared Function SansPlan() As Appareil
-        Dim Appareil As New Appareil()
-        Appareil.Ecrire("EnCours\Image.txt", "N|" & vbCrLf)
-        Return Appareil
-    End Function
-
     ''' <summary>Types a quantity in a box and leaves it.</summary>
     Private Shared Sub Saisir(ByVal Boite As TextBox, ByVal Texte As String)
         Boite.Text = Texte
@@ -27,7 +21,7 @@ Public Class EnregistrementTests
 
     <Fact>
     Public Sub Job12_ChaqueActiviteEnregistreUneFicheParParcelleEtLeJournal()
-        Using Appareil = SansPlan()
+        Using Appareil = Tests.Appareil.SansPlan()
             Dim Accueil = Appareil.Accueil()
             Dim Activites = {
                 Tuple.Create(Accueil.MenuEnrInter, "Inter", CStr(Nothing), 218),
@@ -56,7 +50,7 @@ Public Class EnregistrementTests
 
     <Fact>
     Public Sub Job12_LaListeDesProduitsSuitLaDispositionDeSonActivite()
-        Using Appareil = SansPlan()
+        Using Appareil = Tests.Appareil.SansPlan()
             Dim Accueil = Appareil.Accueil()
             Accueil.MenuEnrSemPlant.PerformClick()
             Assert.Equal("Dens/Ha", Accueil.ColumnHeader45.Text)
@@ -79,7 +73,7 @@ Public Class EnregistrementTests
 
     <Fact>
     Public Sub Job12_LeTempsParHectareEtLeTempsTotalSeConvertissent()
-        Using Appareil = SansPlan()
+        Using Appareil = Tests.Appareil.SansPlan()
             Dim Accueil = Appareil.Accueil()
             Accueil.MenuEnrInter.PerformClick()
             Appareil.Choisir(Accueil.ListProduit, "002")
@@ -96,7 +90,7 @@ Public Class EnregistrementTests
 
     <Fact>
     Public Sub Job12_LesEngraisOrganiquesSeComptentSurLaSAUEParTonne()
-        Using Appareil = SansPlan()
+        Using Appareil = Tests.Appareil.SansPlan()
             Dim Accueil = Appareil.Accueil()
             Accueil.MenuEnrEngrais.PerformClick()
             Appareil.Choisir(Accueil.ListProduit, "003")
@@ -115,7 +109,7 @@ Public Class EnregistrementTests
 
     <Fact>
     Public Sub Job12_UneQuantiteNulleEstRefuseeUneSecondeSaisieContinueLaNumerotation()
-        Using Appareil = SansPlan()
+        Using Appareil = Tests.Appareil.SansPlan()
             Dim Accueil = Appareil.Accueil()
             Appareil.Repondre("OK")
             Enregistrer(Accueil, Accueil.MenuEnrHerb, "002", "0")

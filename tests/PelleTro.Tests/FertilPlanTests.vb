@@ -6,7 +6,7 @@ Public Class FertilPlanTests
 
     <Fact>
     Public Sub Job13_LePlanDesParcellesSEnregistreCommeUnApportDEngrais()
-        Using Appareil = EnregistrementTests.SansPlan()
+        Using Appareil = Tests.Appareil.SansPlan()
             Dim Accueil = Appareil.Accueil()
             Accueil.MenuEnrEngraisPlans.PerformClick()
             Dim Plan = Ouvert()
@@ -32,7 +32,7 @@ Public Class FertilPlanTests
 
     <Fact>
     Public Sub Job13_DesParcellesDePlansDifferentsOuSansPlanSontRefusees()
-        Using Appareil = EnregistrementTests.SansPlan()
+        Using Appareil = Tests.Appareil.SansPlan()
             Dim Accueil = Appareil.Accueil()
             Accueil.MenuParcTout.PerformClick()
             Appareil.Choisir(Accueil.ListParc, "00021")

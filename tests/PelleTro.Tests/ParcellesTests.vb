@@ -2,16 +2,9 @@ Imports Microsoft.WindowsCE.Forms
 
 Public Class ParcellesTests
 
-    ''' <summary>A device folder whose window opens without the plan.</summary>
-    Private Shared Function SansPlan() As Appareil
-        Dim Appareil As New Appareil()
-        Appareil.Ecrire("EnCours\Image.txt", "N|" & vbCrLf)
-        Return Appareil
-    End Function
-
     <Fact>
     Public Sub Job3_LesBoutonsChangentLaCampagneDUnAn()
-        Using Appareil = SansPlan()
+        Using Appareil = Tests.Appareil.SansPlan()
             Dim Accueil = Appareil.Accueil()
             Accueil.ButtonAnPrec.PerformClick()
             Assert.Equal("2025", Accueil.TextCampagne.Text)
@@ -23,7 +16,7 @@ Public Class ParcellesTests
 
     <Fact>
     Public Sub Job4_LaListeNeMontreQueLesParcellesDeLaCampagne()
-        Using Appareil = SansPlan()
+        Using Appareil = Tests.Appareil.SansPlan()
             Dim Accueil = Appareil.Accueil()
             Accueil.MenuParcTout.PerformClick()
             Assert.True(Accueil.ListParc.Visible)
@@ -37,7 +30,7 @@ Public Class ParcellesTests
 
     <Fact>
     Public Sub Job5_UneParcelleChoisieSAjouteUneParcelleDejaEnListeEstRefusee()
-        Using Appareil = SansPlan()
+        Using Appareil = Tests.Appareil.SansPlan()
             Appareil.Ecrire("EnCours\CourParc.txt", "")
             Dim Accueil = Appareil.Accueil()
             Assert.False(Accueil.MenuEnr.Enabled)
@@ -58,7 +51,7 @@ Public Class ParcellesTests
 
     <Fact>
     Public Sub Job5_ApresLEnteteIlotToutLIlotSAjouteSaufLesParcellesDejaEnListe()
-        Using Appareil = SansPlan()
+        Using Appareil = Tests.Appareil.SansPlan()
             Dim Accueil = Appareil.Accueil()
             Accueil.MenuParcTout.PerformClick()
             Appareil.Choisir(Accueil.ListParc, "00021")
@@ -74,7 +67,7 @@ Public Class ParcellesTests
 
     <Fact>
     Public Sub Job6_UneParcelleSeRetireApresConfirmationLEnteteVideLaListe()
-        Using Appareil = SansPlan()
+        Using Appareil = Tests.Appareil.SansPlan()
             Dim Accueil = Appareil.Accueil()
             Appareil.Repondre("No", "Yes")
             Appareil.Choisir(Accueil.ListCourParc, "00011")
@@ -97,7 +90,7 @@ Public Class ParcellesTests
 
     <Fact>
     Public Sub Job7_LaListeEnCoursEstGardeeEtRelueAuDemarrage()
-        Using Appareil = SansPlan()
+        Using Appareil = Tests.Appareil.SansPlan()
             Dim Accueil = Appareil.Accueil()
             Accueil.MenuParcTout.PerformClick()
             Appareil.Choisir(Accueil.ListParc, "00021")
@@ -118,7 +111,7 @@ Public Class ParcellesTests
 
     <Fact>
     Public Sub Job8_LAssolementMontreLeRecapitulatifEtSeFermeSurLEntete()
-        Using Appareil = SansPlan()
+        Using Appareil = Tests.Appareil.SansPlan()
             Dim Accueil = Appareil.Accueil()
             Accueil.MenuParcAssol.PerformClick()
             Assert.True(Accueil.ListAssol.Visible)
@@ -133,7 +126,7 @@ Public Class ParcellesTests
 
     <Fact>
     Public Sub Job16_LEcranTourneEtLeClavierNeSertQuALaSaisie()
-        Using Appareil = SansPlan()
+        Using Appareil = Tests.Appareil.SansPlan()
             Dim Accueil = Appareil.Accueil()
             Accueil.MenuRotation.PerformClick()
             Assert.Equal(ScreenOrientation.Angle90, SystemSettings.ScreenOrientation)
@@ -153,7 +146,7 @@ Public Class ParcellesTests
 
     <Fact>
     Public Sub Job18_XFermeLaFenetre()
-        Using Appareil = SansPlan()
+        Using Appareil = Tests.Appareil.SansPlan()
             Dim Accueil = Appareil.Accueil()
             Accueil.MenuQuitter.PerformClick()
             Assert.False(Accueil.Visible)
