@@ -41,7 +41,7 @@ Public Class PlanTests
     <Fact>
     Public Sub Job9_LeBoutonDUneParcelleMontreSonIlotAjouterEtRemplacerLeMettentEnListe()
         Using Appareil As New Appareil()
-            Dim Ilot As String = "", Ajout As String(), Remplace As String() = Nothing
+            Dim Ilot As String = "", Ajout As String() = Nothing, Remplace As String() = Nothing
             Appareil.Pendant(
                 Sub()
                     Dim Plan = PelleTro.My.MyProject.Forms.Plan
