@@ -19,9 +19,9 @@ Module Iexplore
         If System.IO.File.Exists(System.IO.Path.Combine(Dossier, Reste)) Then Return System.IO.Path.Combine(Dossier, Reste)
         For Each SousDossier In System.IO.Directory.GetDirectories(Dossier)
             Dim Nom As String = System.IO.Path.GetFileName(SousDossier)
-            If Reste.StartsWith(Nom) AndAlso Trouver(SousDossier, Reste.Substring(Nom.Length)) IsNot Nothing Then
-                Return Trouver(SousDossier, Reste.Substring(Nom.Length))
-            End If
+            If Not Reste.StartsWith(Nom) Then Continue For
+            Dim Trouve As String = Trouver(SousDossier, Reste.Substring(Nom.Length))
+            If Trouve IsNot Nothing Then Return Trouve
         Next
         Return Nothing
     End Function
