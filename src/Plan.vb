@@ -699,7 +699,7 @@ L0:
             End If
             Using writer As IO.StreamWriter = _
             New IO.StreamWriter("My Documents\PelleTro\EnCours\Image.txt", False, System.Text.Encoding.UTF8)
-                writer.WriteLine(Enreg)
+                writer.Write(Enreg & vbCrLf)
                 writer.Close()
 
             End Using

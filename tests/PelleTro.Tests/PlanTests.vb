@@ -61,10 +61,9 @@ Public Class PlanTests
                     Boutons(Plan).Single(Function(b) b.Left = 25 And b.Top = 135).PerformClick()
                     Plan.Button2Ajout.PerformClick()
                     Appareil.Repondre("Yes", "Yes")
-                    ClicBarre(Plan, Plan.ToolBarButton3)
-                    Assert.StartsWith("O|\My Documents\PelleTro\Plan1.jpg", Appareil.Lire("EnCours\Image.txt").TrimStart(ChrW(&HFEFF)))
                     ClicBarre(Plan, Plan.ToolBarButton4)
                     Assert.StartsWith("N|", Appareil.Lire("EnCours\Image.txt").TrimStart(ChrW(&HFEFF)))
+                    ClicBarre(Plan, Plan.ToolBarButton3)
                     ClicBarre(Plan, Plan.ToolBarButton1)
                 End Sub)
             Dim Accueil2 = Appareil.Accueil()
@@ -77,6 +76,20 @@ Public Class PlanTests
             Appareil.Declencher(Accueil2, "OnDeactivate", EventArgs.Empty)
             Assert.True(Accueil2.Visible)
             Assert.Equal(4, Appareil.Lire("EnCours\CourParc.txt").Split(ChrW(13)).Count(Function(l) l.Contains("|2026|")))
+
+            ' The next start opens the plan that the toolbar set, at the same address.
+            Accueil2.Dispose()
+            PelleTro.My.MyProject.Forms.Accueil = Nothing
+            PelleTro.My.MyProject.Forms.Plan = Nothing
+            PelleTro.Module1.AdresseImage = Nothing
+            Dim Adresse As String = Nothing
+            Appareil.Pendant(
+                Sub()
+                    Adresse = PelleTro.Module1.AdresseImage
+                    ClicBarre(PelleTro.My.MyProject.Forms.Plan, PelleTro.My.MyProject.Forms.Plan.ToolBarButton1)
+                End Sub)
+            Appareil.Accueil()
+            Assert.Equal("\My Documents\PelleTro\Plan1.jpg", Adresse)
         End Using
     End Sub
 
