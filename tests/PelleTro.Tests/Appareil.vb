@@ -41,13 +41,32 @@ Public Class Appareil
         ' (a link that ln makes, since MONO_IOMAP would map the name's backslashes).
         Process.Start(New ProcessStartInfo("ln", "-s ""My Documents/PelleTro/Plan1.jpg"" ""\My Documents\PelleTro\Plan1.jpg""") With {.WorkingDirectory = Racine, .UseShellExecute = False}).WaitForExit()
         Environment.CurrentDirectory = Racine
-        ' A new start of the program: its module's values start empty.
+        Depart()
+    End Sub
+
+    ''' <summary>A new start of the program: its module's values start empty.</summary>
+    Private Shared Sub Depart()
         PelleTro.Module1.TotSAU = 0
         PelleTro.Module1.TotSAUE = 0
         PelleTro.Module1.Campagne = 0
         PelleTro.Module1.Ilot = False
         PelleTro.Module1.AdresseImage = Nothing
     End Sub
+
+    Private Shared Sub FermerFenetres()
+        For Each Fenetre As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
+            Fenetre.Dispose()
+        Next
+        PelleTro.My.MyProject.Forms.Accueil = Nothing
+        PelleTro.My.MyProject.Forms.Plan = Nothing
+    End Sub
+
+    ''' <summary>The program quit and started again in this folder: its main window, loaded anew.</summary>
+    Public Function Redemarrer() As PelleTro.Accueil
+        FermerFenetres()
+        Depart()
+        Return Accueil()
+    End Function
 
     ''' <summary>A device folder whose window opens without the plan.</summary>
     Public Shared Function SansPlan() As Appareil
@@ -154,11 +173,7 @@ Public Class Appareil
     Public Sub Dispose() Implements IDisposable.Dispose
         Minuterie.Stop()
         Attente.Stop()
-        For Each Fenetre As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
-            Fenetre.Dispose()
-        Next
-        PelleTro.My.MyProject.Forms.Accueil = Nothing
-        PelleTro.My.MyProject.Forms.Plan = Nothing
+        FermerFenetres()
         Environment.CurrentDirectory = Path.GetTempPath()
         Directory.Delete(Racine, True)
     End Sub

@@ -100,9 +100,7 @@ Public Class ParcellesTests
             Assert.StartsWith("00021|002|002|Le Moulin ", Lignes(2))
             Assert.EndsWith("|Oléagineux                              |00002", Lignes(2))
 
-            Accueil.Dispose()
-            PelleTro.My.MyProject.Forms.Accueil = Nothing
-            Accueil = Appareil.Accueil()
+            Accueil = Appareil.Redemarrer()
             Assert.Equal({"00011", "00012", "00021"}, Accueil.ListCourParc.Items.Cast(Of ListViewItem).Select(Function(l) l.Text))
             Assert.Equal("00002", Accueil.ListCourParc.Items(2).SubItems(9).Text)
             Assert.Equal("31.15", Accueil.TextTotSAU.Text)

@@ -78,17 +78,13 @@ Public Class PlanTests
             Assert.Equal(4, Appareil.Lire("EnCours\CourParc.txt").Split(ChrW(13)).Count(Function(l) l.Contains("|2026|")))
 
             ' The next start opens the plan that the toolbar set, at the same address.
-            Accueil2.Dispose()
-            PelleTro.My.MyProject.Forms.Accueil = Nothing
-            PelleTro.My.MyProject.Forms.Plan = Nothing
-            PelleTro.Module1.AdresseImage = Nothing
             Dim Adresse As String = Nothing
             Appareil.Pendant(
                 Sub()
                     Adresse = PelleTro.Module1.AdresseImage
                     ClicBarre(PelleTro.My.MyProject.Forms.Plan, PelleTro.My.MyProject.Forms.Plan.ToolBarButton1)
                 End Sub)
-            Appareil.Accueil()
+            Appareil.Redemarrer()
             Assert.Equal("\My Documents\PelleTro\Plan1.jpg", Adresse)
         End Using
     End Sub
