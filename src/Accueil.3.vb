@@ -161,12 +161,11 @@ Partial Public Class Accueil
                     Item.SubItems.Add(Annee)
                     Item.SubItems.Add([Type])
                     Item.SubItems.Add(Trim(Assol))
-                    ' Val stops reading at the comma, so the comma becomes a dot only when the
-                    ' whole-number part is above zero. "12,50" becomes "12.50", while "0,75" keeps
-                    ' its comma.
-                    If Val(TotalHa) > 0 Then TotalHa = Replace(TotalHa, ",", ".")
+                    ' Val stops reading at the comma, so a comma becomes a dot: "12,50" becomes
+                    ' "12.50" and "0,75" becomes "0.75".
+                    If InStr(TotalHa, ",") > 0 Then TotalHa = Replace(TotalHa, ",", ".")
                     Item.SubItems.Add(Trim(TotalHa))
-                    If Val(AssolHa) > 0 Then AssolHa = Replace(AssolHa, ",", ".")
+                    If InStr(AssolHa, ",") > 0 Then AssolHa = Replace(AssolHa, ",", ".")
                     Item.SubItems.Add(Trim(AssolHa))
                     Item.SubItems.Add(NbAssol)
                     Item.SubItems.Add(Trim(Campa2))

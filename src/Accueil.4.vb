@@ -148,7 +148,8 @@ Partial Public Class Accueil
 
     ''' <summary>
     ''' Appends one record per row of ListCourParc to the activity file named by ProdActe, then one
-    ''' matching entry per row to Journal.txt. Errors are skipped statement by statement.
+    ''' matching entry per row to Journal.txt. Errors are skipped statement by statement, but a
+    ''' write that fails shows its message and leaves the form as it was.
     ''' </summary>
     Private Function Enregistrements()
         On Error Resume Next
@@ -240,6 +241,9 @@ Partial Public Class Accueil
 
         Dim RepetNo As String
 
+        ' A file not yet written fails to read above and counts none; a failed write below stops
+        ' the entry with the form as it was.
+        Err.Clear()
         For i = 0 To ListCourParc.Items.Count - 1
             Xtours = Xtours + 1
             RepetNo = Format(Xtours, "00000")
@@ -301,10 +305,11 @@ Partial Public Class Accueil
                 Dim Qte, Originalsep, centiemesHa As Integer
                 Dim tObjet() As Char = {":"}
                 ' IndexOf is zero-based and Mid one-based, so +2 lands just after the colon.
-                ' "12:30" gives Qte 12, because Val stops at the colon, and centiemesHa 30.
+                ' "12:30" gives Qte 12, because Val stops at the colon, and centiemesHa 30; "2",
+                ' with no colon, gives 2 hours and no minutes.
                 Originalsep = TextEnrQteHa.Text.IndexOf(New String(tObjet))
                 Qte = Val(TextEnrQteHa.Text) 'depart
-                centiemesHa = Val(Mid(TextEnrQteHa.Text, Originalsep + 2, 2))
+                If Originalsep >= 0 Then centiemesHa = Val(Mid(TextEnrQteHa.Text, Originalsep + 2, 2))
 
 
                 StrTransit1 = RepetNo & "|" & DateTrans & "|" & Parcelle & "|" & ProdEnrg & "|" & _
@@ -378,6 +383,7 @@ Partial Public Class Accueil
             End Using
 
         Next
+        If Err.Number <> 0 Then GoTo L1
 
 
         'Récupération du nombre de lignes du fichiers pour NbEnrBis
@@ -403,6 +409,7 @@ Partial Public Class Accueil
         NbEnrBis = NbEnrBis - 1
 
         'Enregistrement du Journal.txt
+        Err.Clear()
         For i = 0 To ListCourParc.Items.Count - 1
             Obtours = Obtours + 1
             RepetNo = Format(Obtours, "00000")
@@ -427,6 +434,7 @@ Partial Public Class Accueil
                 objFichier.Close()
             End Using
         Next
+        If Err.Number <> 0 Then GoTo L1
 
         ' Inputs and ProdActe are cleared so the next record starts from a blank form.
         ButtonAnnulEnrProd.Text = ""
@@ -442,6 +450,7 @@ Partial Public Class Accueil
         Exit Function
         Resume L1
 L1:
+        MessageBox.Show("Enregistrement impossible : " & Err.Description, "Enregistrement d'un apport", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
     End Function
 
     ''' <summary>

@@ -135,14 +135,14 @@ Partial Public Class Accueil
                         MyListItem.SubItems.Add(Trim(NomPar))
 
                         ' Val reads only "." as a decimal point and stops at a comma. The comma is
-                        ' swapped so "12,50" counts as 12.5 rather than 12.
-                        If Val(SurfCad) > 0 Then
+                        ' swapped so "12,50" counts as 12.5 rather than 12, and "0,50" as 0.5.
+                        If InStr(SurfCad, ",") > 0 Then
                             SurfCad = Replace(SurfCad, ",", ".")
                         End If
                         MyListItem.SubItems.Add(Trim(SurfCad))
 
                         TotSAU = TotSAU + Val(SurfCad)
-                        If Val(SurfPAC) > 0 Then
+                        If InStr(SurfPAC, ",") > 0 Then
                             SurfPAC = Replace(SurfPAC, ",", ".")
                         End If
                         MyListItem.SubItems.Add(Trim(SurfPAC))
@@ -423,8 +423,12 @@ Erreur:
     End Sub
 
     Private Sub TextEnrQteHa_KeyPress1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextEnrQteHa.KeyPress
-        ' A "." is accepted only after at least one character. Every other non-digit is swallowed.
+        ' A "." is accepted only after at least one character, and in time mode a ":" too, as in
+        ' the total box. Every other non-digit is swallowed.
         If Len(TextEnrQteHa.Text) >= 1 And e.KeyChar = "." Then
+            Exit Sub
+        End If
+        If Histo < 10 And Len(TextEnrQteHa.Text) >= 1 And e.KeyChar = ":" Then
             Exit Sub
         End If
         If Not Char.IsDigit(e.KeyChar) Then
@@ -593,11 +597,13 @@ Erreur:
             Min = Val(Mid(TextEnrQteTot.Text, 4, 2))
             TotHa = TotHa * 60 + Min
             ' Total minutes are divided by the hectares and rounded to whole minutes, for example
-            ' 270 / 3 = 90, shown as "01:30".
-            Tot = (TotHa / Val(TextEnrHa.Text))
-            Min = Tot Mod 60
-            Heu = (Tot - Min) / 60
-            TextEnrQteHa.Text = Format(Heu, "00") + ":" + Format(Min, "00")
+            ' 270 / 3 = 90, shown as "01:30". No hectares leave the time per hectare as it was.
+            If Val(TextEnrHa.Text) > 0 Then
+                Tot = (TotHa / Val(TextEnrHa.Text))
+                Min = Tot Mod 60
+                Heu = (Tot - Min) / 60
+                TextEnrQteHa.Text = Format(Heu, "00") + ":" + Format(Min, "00")
+            End If
         End If
         TextEnrQteTot.ForeColor = Color.Black
         TextEnrQteTot.BackColor = Color.White

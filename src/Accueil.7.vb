@@ -104,6 +104,7 @@ Partial Public Class Accueil
                     TextConsHeuresHa.Text = Mid(DebutNumChamp, c + 105, 2)
                     TextConsHeuresHa.Text = TextConsHeuresHa.Text & " : " & Mid(DebutNumChamp, c + 108, 2)
                     TextConsSup.Text = Mid(DebutNumChamp, c + 111, 6)
+                    TextConsSup.Text = Replace(TextConsSup.Text, ",", ".")
                     heure = Val(Mid(DebutNumChamp, c + 105, 2))
                     minute = Val(Mid(DebutNumChamp, c + 108, 2))
                     ' Time per hectare is scaled by the area and split back into hours and

@@ -80,11 +80,26 @@ Public Class EnregistrementTests
             Saisir(Accueil.TextEnrQteHa, "02:15")
             ' 135 min/ha × 20.75 ha = 2801 min.
             Assert.Equal("46:41", Accueil.TextEnrQteTot.Text)
+            Dim DeuxPoints As New KeyPressEventArgs(":"c)
+            Appareil.Declencher(Accueil.TextEnrQteHa, "OnKeyPress", DeuxPoints)
+            Assert.False(DeuxPoints.Handled)
             Saisir(Accueil.TextEnrQteTot, "10:00")
             ' 600 min / 20.75 ha = 29 min/ha.
             Assert.Equal("00:29", Accueil.TextEnrQteHa.Text)
             Accueil.ButtonEnr.PerformClick()
             Assert.Equal("|00|29|", Fiches(Appareil, "EnCours\Inter.txt")(0).Substring(104, 7))
+
+            ' One parcel left, its area emptied: a total time changes nothing; whole hours alone.
+            Appareil.Repondre("Yes")
+            Appareil.Choisir(Accueil.ListCourParc, "00012")
+            Accueil.MenuEnrInter.PerformClick()
+            Appareil.Choisir(Accueil.ListProduit, "002")
+            Accueil.TextEnrHa.Text = ""
+            Saisir(Accueil.TextEnrQteTot, "10:00")
+            Assert.Equal("00:45", Accueil.TextEnrQteHa.Text)
+            Saisir(Accueil.TextEnrQteHa, "2")
+            Accueil.ButtonEnr.PerformClick()
+            Assert.Equal("|02|00|", Fiches(Appareil, "EnCours\Inter.txt")(2).Substring(104, 7))
         End Using
     End Sub
 
@@ -124,6 +139,13 @@ Public Class EnregistrementTests
             Dim Journal = Fiches(Appareil, "EnCours\Journal.txt")
             Assert.Equal({"00001", "00002", "00003", "00004", "00005", "00006"}, Journal.Select(Function(f) f.Substring(0, 5)))
             Assert.Equal("|00004|00012|", Journal(5).Substring(111))
+
+            ' A record that cannot be written is reported, and the entry stays on screen.
+            Directory.Delete(Appareil.Chemin("EnCours"), True)
+            Appareil.Repondre("OK")
+            Enregistrer(Accueil, Accueil.MenuEnrHerb, "001", "3")
+            Assert.StartsWith("Enregistrement impossible", Appareil.Messages.Last())
+            Assert.True(Accueil.PanelEnr.Visible)
         End Using
     End Sub
 
