@@ -53,14 +53,16 @@ Public Class Plan
         CoulCulture = ""
         LigneCulture = 0
         On Error Resume Next
-        For Lig = 0 To Me.Controls.Count - 1
+        For Lig = Me.Controls.Count - 1 To 0 Step -1
             If Me.Controls.Item(Lig).Name = "BTI" Then
-                ' The designer's BTI button is taken out of Me.Controls so it holds no place among
-                ' the indexes BTI_Click pairs with ListViewBTI entries.
-                Me.Controls.Remove(Me.BTI)
+                ' The designer's BTI button and the parcel buttons of an earlier image are taken
+                ' out of Me.Controls so they hold no place among the indexes BTI_Click pairs with
+                ' ListViewBTI entries.
+                Me.Controls.RemoveAt(Lig)
             End If
 
         Next Lig
+        ListViewBTI.Items.Clear()
 
     End Function
     Dim Pass As Integer
@@ -88,6 +90,8 @@ Public Class Plan
         ' scrolls through AutoScroll.
         DataGrid2.Size = Ami2.Size
         Ami.DrawImage(Ami2, 0, 20)
+        Ami2.Dispose()
+        Ami.Dispose()
         For Each Fichier In Fichiers
             Fichier2 = "\My Documents\PelleTro\" & (Fichier.Name)
             ' Only ImText files whose name begins with the image file's name are kept. For an
@@ -264,13 +268,15 @@ Public Class Plan
                 Pos47 = New Point(APosX(Lig, 47), APosY(Lig, 47))
                 Pos48 = New Point(APosX(Lig, 48), APosY(Lig, 48))
                 Pos49 = New Point(APosX(Lig, 49), APosY(Lig, 49))
-                ' The fill always takes points 1 to 49. Point 50 is drawn in the outline but left
-                ' out of the fill.
+                ' The fill takes the outline's points up to its first zero (Col), at most 1 to 49.
+                ' Point 50 is drawn in the outline but left out of the fill.
                 Dim MesPoints() As Point = New Point() {Pos1, Pos2, Pos3, Pos4, Pos5, Pos6, Pos7, Pos8, Pos9, Pos10,
                     Pos11, Pos12, Pos13, Pos14, Pos15, Pos16, Pos17, Pos18, Pos19, Pos20, Pos21, Pos22, Pos23, Pos24, 
                     Pos25, Pos26, Pos27, Pos28, Pos29, Pos30, Pos31, Pos32, Pos33, Pos34, Pos35, Pos36, Pos37, Pos38,
                     Pos39, Pos40, Pos41, Pos42, Pos43, Pos44, Pos45, Pos46, Pos47, Pos48, Pos49}
+                ReDim Preserve MesPoints(Math.Min(Col, 50) - 2)
                 Ami.FillPolygon(Brosse, MesPoints)
+                Brosse.Dispose()
             End If
             ' Paint calls this method on every redraw. Pass limits the parcel buttons and their
             ' ListViewBTI entries to the first drawing after InitPlan, and a parcel whose click
@@ -280,6 +286,7 @@ Public Class Plan
             Me.Controls.Add(NouvBTI)
             AddHandler NouvBTI.Click, AddressOf BTI_Click
             With NouvBTI
+                .Name = "BTI"
                 .Font = New Font("Tahoma", 8, FontStyle.Regular)
                 .Width = 72
                 .Height = 30
@@ -398,9 +405,12 @@ Public Class Plan
                     Pos39, Pos40, Pos41, Pos42, Pos43, Pos44, Pos45, Pos46, Pos47, Pos48, Pos49}
 
                 Ami.FillPolygon(Brosse, MesPoints)
+                Brosse.Dispose()
             End If
 
         End If
+        P.Dispose()
+        Ami.Dispose()
 
     End Function
     ''' <summary>
@@ -550,13 +560,13 @@ L2:
                     item1.SubItems.Add(XCode)
                     item1.SubItems.Add(XCulture)
                     item1.SubItems.Add(Trim(XNom))
-                    ' Val stops at a comma, so "12,50" would total as 12. The comma becomes a
-                    ' point here so that AjoutListCourParc can add the areas with Val.
-                    If Val(XSAU) > 0 Then
+                    ' Val stops at a comma, so "12,50" would total as 12 and "0,75" as 0. The
+                    ' comma becomes a point here so that AjoutListCourParc can add the areas with Val.
+                    If InStr(XSAU, ",") > 0 Then
                         XSAU = Replace(XSAU, ",", ".")
                     End If
                     item1.SubItems.Add(Trim(XSAU))
-                    If Val(XSAUE) > 0 Then
+                    If InStr(XSAUE, ",") > 0 Then
                         XSAUE = Replace(XSAUE, ",", ".")
                     End If
                     item1.SubItems.Add(Trim(XSAUE))
@@ -640,8 +650,12 @@ L0:
     Private Sub DataGrid2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles DataGrid2.Paint
         ' Drawing done through CreateGraphics is not kept by the control, so each paint draws the
         ' map again at y 20 and reruns DessinTracer.
+        ' An image that cannot be read, as when none was chosen, leaves the grid without a map.
+        ' The bitmap is released once drawn, which frees the image file.
+        On Error Resume Next
         Dim Ami2 As New Bitmap(AdresseImage)
         e.Graphics.DrawImage(Ami2, 0, 20)
+        Ami2.Dispose()
         DessinTracer()
     End Sub
     Private Sub Button2Close_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2Close.Click

@@ -13,6 +13,9 @@ Public Class PlanTests
     <Fact>
     Public Sub Job10_ImageTxtOuvreLePlanAuDemarrage()
         Using Appareil As New Appareil()
+            ' La Noue's outline has four points, its other places zero.
+            Dim Contour = Appareil.Lire("ImText\Plan1.jpg.00012.txt")
+            Appareil.Ecrire("ImText\Plan1.jpg.00012.txt", Contour.Substring(0, 95) & Contour.Substring(95).Replace("00125;00040|", "00000;00000|"))
             Dim Vu As Boolean = False
             Appareil.Pendant(
                 Sub()
@@ -24,11 +27,16 @@ Public Class PlanTests
                     ' Inside the outline of Maïs grain (colour 09), beside its button.
                     Plan.Refresh()
                     Application.DoEvents()
-                    Using Ecran As New Bitmap(1, 1)
+                    Using Ecran As New Bitmap(3, 1)
                         Using Dessin = Graphics.FromImage(Ecran)
                             Dessin.CopyFromScreen(Plan.DataGrid2.PointToScreen(New Point(210, 190)), Point.Empty, New Size(1, 1))
+                            ' Inside La Noue (Orge d'hiver, colour 03), and outside it, towards the corner.
+                            Dessin.CopyFromScreen(Plan.DataGrid2.PointToScreen(New Point(200, 100)), New Point(1, 0), New Size(1, 1))
+                            Dessin.CopyFromScreen(Plan.DataGrid2.PointToScreen(New Point(60, 30)), New Point(2, 0), New Size(1, 1))
                         End Using
                         Assert.Equal(Color.DeepSkyBlue.ToArgb(), Ecran.GetPixel(0, 0).ToArgb())
+                        Assert.Equal(Color.DarkOrange.ToArgb(), Ecran.GetPixel(1, 0).ToArgb())
+                        Assert.NotEqual(Color.DarkOrange.ToArgb(), Ecran.GetPixel(2, 0).ToArgb())
                     End Using
                     ClicBarre(Plan, Plan.ToolBarButton1)
                 End Sub)
@@ -41,6 +49,8 @@ Public Class PlanTests
     <Fact>
     Public Sub Job9_LeBoutonDUneParcelleMontreSonIlotAjouterEtRemplacerLeMettentEnListe()
         Using Appareil As New Appareil()
+            ' La Noue below one hectare, its areas written with a comma as the transfer writes them.
+            Appareil.Ecrire("Histo\ParcAssol.txt", Appareil.Lire("Histo\ParcAssol.txt").Replace("|8,25  |8,00  |", "|0,75  |0,60  |"))
             Dim Ilot As String = "", Ajout As String() = Nothing, Remplace As String() = Nothing
             Appareil.Pendant(
                 Sub()
@@ -64,6 +74,23 @@ Public Class PlanTests
                     ClicBarre(Plan, Plan.ToolBarButton4)
                     Assert.StartsWith("N|", Appareil.Lire("EnCours\Image.txt").TrimStart(ChrW(&HFEFF)))
                     ClicBarre(Plan, Plan.ToolBarButton3)
+                    ' Another image, its dialog cancelled: no map, and the parcel buttons made anew, not
+                    ' added to those of the first image.
+                    Dim Annuler As New Timer With {.Interval = 100}
+                    AddHandler Annuler.Tick, Sub()
+                                                 Annuler.Stop()
+                                                 Application.OpenForms.Cast(Of Form)().First(Function(f) f.Modal And f IsNot Plan).Close()
+                                             End Sub
+                    Annuler.Start()
+                    Dim Echec As Exception = Nothing
+                    Dim Relever As Threading.ThreadExceptionEventHandler = Sub(s, ev) Echec = ev.Exception
+                    AddHandler Application.ThreadException, Relever
+                    ClicBarre(Plan, Plan.ToolBarButton2)
+                    Plan.Refresh()
+                    Application.DoEvents()
+                    RemoveHandler Application.ThreadException, Relever
+                    Assert.Null(Echec)
+                    Assert.Equal({4, 4}, {Boutons(Plan).Count, Plan.ListViewBTI.Items.Count})
                     ClicBarre(Plan, Plan.ToolBarButton1)
                 End Sub)
             Dim Accueil2 = Appareil.Accueil()
@@ -71,7 +98,7 @@ Public Class PlanTests
             Assert.Equal("Blé tendre d'hiver:" & Iles & "Orge d'hiver:" & Iles &
                          "Colza:Ilôt 002  Le Moulin;Ilôt 002  Le Pré Haut;Maïs grain:Ilôt 002  Le Moulin;Ilôt 002  Le Pré Haut;", Ilot)
             Assert.Equal({"36.75", "35.90"}, Ajout)
-            Assert.Equal({"20.75", "20.00", "2"}, Remplace)
+            Assert.Equal({"13.25", "12.60", "2"}, Remplace)
             ' The rows that Plan added are whole: deactivating the window keeps them.
             Appareil.Declencher(Accueil2, "OnDeactivate", EventArgs.Empty)
             Assert.True(Accueil2.Visible)
