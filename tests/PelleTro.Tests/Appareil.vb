@@ -98,6 +98,11 @@ Public Class Appareil
         File.WriteAllText(Chemin(Relatif), Texte)
     End Sub
 
+    ''' <summary>A file of the device with one piece of its text replaced, as another transfer would write it.</summary>
+    Public Sub Remplacer(ByVal Relatif As String, ByVal Ancien As String, ByVal Nouveau As String)
+        Ecrire(Relatif, Lire(Relatif).Replace(Ancien, Nouveau))
+    End Sub
+
     ''' <summary>The program's main window, loaded in this folder.</summary>
     Public Function Accueil() As PelleTro.Accueil
         Dim Fenetre = PelleTro.My.MyProject.Forms.Accueil

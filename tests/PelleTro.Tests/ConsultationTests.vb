@@ -49,7 +49,7 @@ Public Class ConsultationTests
     Public Sub Job15_ChaqueGenreDeFicheDeLHistoriqueSeMontreEnDetail()
         Using Appareil = Tests.Appareil.SansPlan()
             ' The Inter record's area is written with a comma: it counts whole in the total time.
-            Appareil.Ecrire("Histo\HistoInter.txt", Appareil.Lire("Histo\HistoInter.txt").Replace("|12.50 |", "|12,50 |"))
+            Appareil.Remplacer("Histo\HistoInter.txt", "|12.50 |", "|12,50 |")
             Dim Accueil = Appareil.Accueil()
             Accueil.MenuConsHistoGen.PerformClick()
             Appareil.Choisir(Accueil.ListHisto, "00001")

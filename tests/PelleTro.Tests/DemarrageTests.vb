@@ -33,7 +33,7 @@ Public Class DemarrageTests
             Assert.Equal("20.00", Accueil.TextTotSAUE.Text)
             Assert.True(Accueil.MenuEnr.Enabled)
             ' Areas below one hectare, written with a comma, count in the totals.
-            Appareil.Ecrire("EnCours\CourParc.txt", Appareil.Lire("EnCours\CourParc.txt").Replace("|8.25  |8.00  |", "|0,50  |0,40  |"))
+            Appareil.Remplacer("EnCours\CourParc.txt", "|8.25  |8.00  |", "|0,50  |0,40  |")
             Accueil = Appareil.Redemarrer()
             Assert.Equal({"0.50", "13.00", "12.40"}, {Accueil.ListCourParc.Items(1).SubItems(4).Text, Accueil.TextTotSAU.Text, Accueil.TextTotSAUE.Text})
         End Using

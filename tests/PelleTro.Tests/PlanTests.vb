@@ -50,7 +50,7 @@ Public Class PlanTests
     Public Sub Job9_LeBoutonDUneParcelleMontreSonIlotAjouterEtRemplacerLeMettentEnListe()
         Using Appareil As New Appareil()
             ' La Noue below one hectare, its areas written with a comma as the transfer writes them.
-            Appareil.Ecrire("Histo\ParcAssol.txt", Appareil.Lire("Histo\ParcAssol.txt").Replace("|8,25  |8,00  |", "|0,75  |0,60  |"))
+            Appareil.Remplacer("Histo\ParcAssol.txt", "|8,25  |8,00  |", "|0,75  |0,60  |")
             Dim Ilot As String = "", Ajout As String() = Nothing, Remplace As String() = Nothing
             Appareil.Pendant(
                 Sub()
