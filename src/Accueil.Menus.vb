@@ -52,8 +52,6 @@ Partial Public Class Accueil
 
         Dim NomFichierHisto As String
         NomFichierHisto = nomHisto
-        ' Inside Accueil the name StreamReader resolves to the nested class below, so the IO
-        ' reader must be spelled out in full.
         Dim fichierHisto As System.IO.StreamReader
         Dim NumChampHis As Integer
         fichierHisto = New System.IO.StreamReader(NomFichierHisto, System.Text.Encoding.Default)
@@ -611,25 +609,4 @@ Erreur:
 
 
     End Sub
-
-    ''' <summary>
-    ''' The reader that Accueil's files name StreamReader: it opens a file with the given encoding
-    ''' and reads it whole. It hides System.IO.StreamReader within Accueil.
-    ''' </summary>
-    Public Class StreamReader
-        Inherits System.IO.TextReader
-        Private Lecteur As System.IO.StreamReader
-
-        Public Sub New(ByVal Chemin As String, ByVal Codage As System.Text.Encoding)
-            Lecteur = New System.IO.StreamReader(Chemin, Codage)
-        End Sub
-
-        Public Overrides Function ReadToEnd() As String
-            Return Lecteur.ReadToEnd()
-        End Function
-
-        Public Overrides Sub Close()
-            Lecteur.Close()
-        End Sub
-    End Class
 End Class
