@@ -16,12 +16,12 @@ Partial Public Class Accueil
         On Error Resume Next
         Dim Strb As String : Dim I As Integer
         Dim NomFichier As String
-        Dim NumPar As String : Dim NumIlot As String
+        Dim NumPar As String : Dim Registre As String
         Dim NomPar As String : Dim SurfCad As String : Dim SurfPAC As String
-        Dim NumPrec As String
-        Dim NumParFin As String
+        Dim Culture As String : Dim Famille As String
+        Dim NumPlan As String
         Dim CodeLettre As String
-        Dim CoR As String : Dim CoS As String
+        Dim NumIlot As String : Dim Annee As String
         Dim I1 As Integer
         Dim MyListItem As ListViewItem
 
@@ -116,22 +116,22 @@ Partial Public Class Accueil
                     MyListItem = New ListViewItem
 
                     NumPar = Trim(Mid(CodeLettre, I, 5))
-                    NumIlot = Mid(CodeLettre, I + 6, 3)
-                    CoR = Mid(CodeLettre, I + 10, 3)
+                    Registre = Mid(CodeLettre, I + 6, 3)
+                    NumIlot = Mid(CodeLettre, I + 10, 3)
                     NomPar = Mid(CodeLettre, I + 14, 40)
                     SurfCad = Mid(CodeLettre, I + 55, 6)
                     SurfPAC = Mid(CodeLettre, I + 62, 6)
-                    CoS = Mid(CodeLettre, I + 69, 4)
-                    NumPrec = Mid(CodeLettre, I + 74, 40)
-                    NomFichier = Mid(CodeLettre, I + 115, 40)
-                    NumParFin = Mid(CodeLettre, I + 156, 5)
+                    Annee = Mid(CodeLettre, I + 69, 4)
+                    Culture = Mid(CodeLettre, I + 74, 40)
+                    Famille = Mid(CodeLettre, I + 115, 40)
+                    NumPlan = Mid(CodeLettre, I + 156, 5)
 
                     ' Rows whose parcel number is zero or not numeric are skipped and add nothing
                     ' to the totals.
                     If Val(NumPar) <> 0 Then
                         MyListItem.Text = NumPar
+                        MyListItem.SubItems.Add(Registre)
                         MyListItem.SubItems.Add(NumIlot)
-                        MyListItem.SubItems.Add(CoR)
                         MyListItem.SubItems.Add(Trim(NomPar))
 
                         ' Val reads only "." as a decimal point and stops at a comma. The comma is
@@ -149,10 +149,10 @@ Partial Public Class Accueil
 
                         TotSAUE = TotSAUE + Val(SurfPAC)
 
-                        MyListItem.SubItems.Add(CoS)
-                        MyListItem.SubItems.Add(Trim(NumPrec))
-                        MyListItem.SubItems.Add(Trim(NomFichier))
-                        MyListItem.SubItems.Add(Trim(NumParFin))
+                        MyListItem.SubItems.Add(Annee)
+                        MyListItem.SubItems.Add(Trim(Culture))
+                        MyListItem.SubItems.Add(Trim(Famille))
+                        MyListItem.SubItems.Add(Trim(NumPlan))
                         ListCourParc.Items.Add(MyListItem)
                     End If
                 End If

@@ -14,7 +14,7 @@ Partial Public Class Accueil
         Dim StrTransit As String
         Dim StrTransit1 As String
         Dim i As Integer
-        Dim TailleMot As Integer
+        Dim Debut As Integer
 
         ListProduit.Items.Clear()
         PanelListe.Visible = True
@@ -51,16 +51,16 @@ Partial Public Class Accueil
                 If Histo >= 1 And Histo < 10 Then
                     ' Layout is 3 + 40 + 5 + 40 characters with three separators, 91 in all. A CR
                     ' at position 200 puts the code at 109–111 and the name at 113–152.
-                    TailleMot = i - 91
-                    tTransit = Mid(StrTransit1, TailleMot, 3)
+                    Debut = i - 91
+                    tTransit = Mid(StrTransit1, Debut, 3)
                     tTransit1 = ""
                     tTransit2 = ""
-                    tTransit3 = Trim(Mid(StrTransit1, TailleMot + 4, 40))
-                    tTransit4 = Trim(Mid(StrTransit1, TailleMot + 45, 5))
+                    tTransit3 = Trim(Mid(StrTransit1, Debut + 4, 40))
+                    tTransit4 = Trim(Mid(StrTransit1, Debut + 45, 5))
                     tTransit5 = ""
                     tTransit6 = ""
                     tTransit7 = ""
-                    tTransit8 = Trim(Mid(StrTransit1, TailleMot + 51, 40))
+                    tTransit8 = Trim(Mid(StrTransit1, Debut + 51, 40))
 
                 ElseIf Histo >= 10 And Histo < 20 Then
                     ColumnHeader41.Width = 360
@@ -75,16 +75,16 @@ Partial Public Class Accueil
 
                     ' Layout is 3 + three 40-character fields + four 11-character fields with
                     ' seven separators, 174 in all.
-                    TailleMot = i - 174
+                    Debut = i - 174
 
-                    tTransit = Mid(StrTransit1, TailleMot, 3)
-                    tTransit1 = Trim(Mid(StrTransit1, TailleMot + 4, 40))
-                    tTransit2 = Trim(Mid(StrTransit1, TailleMot + 45, 40))
-                    tTransit3 = Trim(Mid(StrTransit1, TailleMot + 86, 40))
-                    tTransit4 = Trim(Mid(StrTransit1, TailleMot + 127, 11))
-                    tTransit5 = Trim(Mid(StrTransit1, TailleMot + 139, 11))
-                    tTransit6 = Trim(Mid(StrTransit1, TailleMot + 151, 11))
-                    tTransit7 = Trim(Mid(StrTransit1, TailleMot + 163, 11))
+                    tTransit = Mid(StrTransit1, Debut, 3)
+                    tTransit1 = Trim(Mid(StrTransit1, Debut + 4, 40))
+                    tTransit2 = Trim(Mid(StrTransit1, Debut + 45, 40))
+                    tTransit3 = Trim(Mid(StrTransit1, Debut + 86, 40))
+                    tTransit4 = Trim(Mid(StrTransit1, Debut + 127, 11))
+                    tTransit5 = Trim(Mid(StrTransit1, Debut + 139, 11))
+                    tTransit6 = Trim(Mid(StrTransit1, Debut + 151, 11))
+                    tTransit7 = Trim(Mid(StrTransit1, Debut + 163, 11))
                     tTransit8 = ""
 
                 ElseIf Histo >= 20 And Histo < 30 Then
@@ -98,30 +98,30 @@ Partial Public Class Accueil
 
                     ' Layout is 3 + 40 + three 5-character nutrient fields + 40 with five
                     ' separators, 103 in all.
-                    TailleMot = i - 103
+                    Debut = i - 103
 
-                    tTransit = Mid(StrTransit1, TailleMot, 3)
+                    tTransit = Mid(StrTransit1, Debut, 3)
                     tTransit1 = ""
                     tTransit2 = ""
-                    tTransit3 = Trim(Mid(StrTransit1, TailleMot + 4, 40))
+                    tTransit3 = Trim(Mid(StrTransit1, Debut + 4, 40))
                     tTransit4 = ""
-                    tTransit5 = Trim(Mid(StrTransit1, TailleMot + 45, 5))
-                    tTransit6 = Trim(Mid(StrTransit1, TailleMot + 51, 5))
-                    tTransit7 = Trim(Mid(StrTransit1, TailleMot + 57, 5))
-                    tTransit8 = Trim(Mid(StrTransit1, TailleMot + 63, 40))
+                    tTransit5 = Trim(Mid(StrTransit1, Debut + 45, 5))
+                    tTransit6 = Trim(Mid(StrTransit1, Debut + 51, 5))
+                    tTransit7 = Trim(Mid(StrTransit1, Debut + 57, 5))
+                    tTransit8 = Trim(Mid(StrTransit1, Debut + 63, 40))
 
                 ElseIf Histo >= 30 And Histo < 50 Then
                     ' Layout is 3 + 40 + 11 + 40 with three separators, 97 in all.
-                    TailleMot = i - 97
-                    tTransit = Mid(StrTransit1, TailleMot, 3)
+                    Debut = i - 97
+                    tTransit = Mid(StrTransit1, Debut, 3)
                     tTransit1 = ""
                     tTransit2 = ""
-                    tTransit3 = Trim(Mid(StrTransit1, TailleMot + 4, 40))
-                    tTransit4 = Trim(Mid(StrTransit1, TailleMot + 45, 11))
+                    tTransit3 = Trim(Mid(StrTransit1, Debut + 4, 40))
+                    tTransit4 = Trim(Mid(StrTransit1, Debut + 45, 11))
                     tTransit5 = ""
                     tTransit6 = ""
                     tTransit7 = ""
-                    tTransit8 = Trim(Mid(StrTransit1, TailleMot + 57, 40))
+                    tTransit8 = Trim(Mid(StrTransit1, Debut + 57, 40))
 
                 End If
 
@@ -157,7 +157,7 @@ Partial Public Class Accueil
         Dim StrTransit As String
         Dim StrTransit1 As String
 
-        Dim Doses As String
+        Dim Chemin As String
         Dim DateTrans As String
         Dim Obtours As Integer
         Dim Xtours As Integer
@@ -172,7 +172,7 @@ Partial Public Class Accueil
 
         StrTransit = ""
         StrTransit1 = ""
-        Doses = ""
+        Chemin = ""
         Dim Parcelle As String
         Dim Produit As String
         Dim DoseHa As String
@@ -199,9 +199,9 @@ Partial Public Class Accueil
         End While
 
         'Récupération du nombre de lignes du fichiers pour Obtours
-        Doses = "My Documents\PelleTro\EnCours\" & Trim(ProdActe) & ".txt"
+        Chemin = "My Documents\PelleTro\EnCours\" & Trim(ProdActe) & ".txt"
         Dim fileReader As String
-        fileReader = Doses
+        fileReader = Chemin
         Dim sr As StreamReader = New StreamReader(fileReader, System.Text.Encoding.Default)
         StrTransit = sr.ReadToEnd()
         StrTransit = Trim(StrTransit)
@@ -377,7 +377,7 @@ Partial Public Class Accueil
 
             ' The file is reopened in append mode for each parcel. WriteLine adds its own line
             ' break after any vbNewLine already in the record.
-            Using objFichier As New System.IO.StreamWriter(Doses, True, System.Text.Encoding.UTF8)
+            Using objFichier As New System.IO.StreamWriter(Chemin, True, System.Text.Encoding.UTF8)
                 objFichier.WriteLine(StrTransit1)
                 objFichier.Close()
             End Using
@@ -387,13 +387,13 @@ Partial Public Class Accueil
 
 
         'Récupération du nombre de lignes du fichiers pour NbEnrBis
-        Doses = "My Documents\PelleTro\EnCours\Journal.txt"
+        Chemin = "My Documents\PelleTro\EnCours\Journal.txt"
 
         ' This is the same CR count as above, on Journal.txt. The journal's own numbers continue
         ' from it; a journal not yet written counts none.
         StrTransit = ""
         StrTransit1 = ""
-        Dim sr2 As StreamReader = New StreamReader(Doses, System.Text.Encoding.Default)
+        Dim sr2 As StreamReader = New StreamReader(Chemin, System.Text.Encoding.Default)
         StrTransit = sr2.ReadToEnd()
         StrTransit = Trim(StrTransit)
         sr2.Close()
@@ -429,7 +429,7 @@ Partial Public Class Accueil
             ' this line as 5|10|40|12|40|5|5|, so ProdActe must fill 12 characters and Parcelle 5.
             StrTransit1 = TabTotale & "|" & DateTrans & "|" & ProdEnrg & "|" & ProdActe & "|" & _
                 NomProduit & "|" & RepetNo & "|" & Parcelle & "|" & vbNewLine
-            Using objFichier As New System.IO.StreamWriter(Doses, True, System.Text.Encoding.UTF8)
+            Using objFichier As New System.IO.StreamWriter(Chemin, True, System.Text.Encoding.UTF8)
                 objFichier.WriteLine(StrTransit1)
                 objFichier.Close()
             End Using
@@ -490,7 +490,7 @@ L1:
         Dim tTransit5, tTransit6 As String
         Dim i As Integer
         Dim StrTransit1 As String
-        Dim Plot As Integer
+        Dim Debut As Integer
         ' From 200 to 299 the text is used whole. Otherwise the first character and the last two
         ' are dropped.
         If Histo >= 200 And Histo < 300 Then
@@ -510,11 +510,11 @@ L1:
                 item = New ListViewItem
                 ' Each history line is 124 characters up to its CR: 5|10|40|12|40|5|5|, trailing
                 ' separator included.
-                Plot = i - 124
-                tTransit = Mid(StrTransit1, Plot, 5)
-                tTransit1 = Trim(Mid(StrTransit1, Plot + 6, 10))
-                tTransit2 = Mid(StrTransit1, Plot + 17, 40)
-                tTransit3 = Mid(StrTransit1, Plot + 58, 12)
+                Debut = i - 124
+                tTransit = Mid(StrTransit1, Debut, 5)
+                tTransit1 = Trim(Mid(StrTransit1, Debut + 6, 10))
+                tTransit2 = Mid(StrTransit1, Debut + 17, 40)
+                tTransit3 = Mid(StrTransit1, Debut + 58, 12)
 
                 ' A non-empty Consult keeps only lines whose 12-character activity field, trimmed,
                 ' matches it.
@@ -523,9 +523,9 @@ L1:
                 End If
 
 
-                tTransit4 = Mid(StrTransit1, Plot + 71, 40)
-                tTransit5 = Mid(StrTransit1, Plot + 112, 5)
-                tTransit6 = Mid(StrTransit1, Plot + 118, 5)
+                tTransit4 = Mid(StrTransit1, Debut + 71, 40)
+                tTransit5 = Mid(StrTransit1, Debut + 112, 5)
+                tTransit6 = Mid(StrTransit1, Debut + 118, 5)
 
                 ' Keeps a line only if its 40-character field matches column 3 of a current
                 ' parcel.
@@ -607,7 +607,7 @@ L3:
         Dim i As Integer
         Dim j As Integer
         Dim TailleMot As Integer
-        Dim Message1 As String
+        Dim Champ As String
         ' While Cartovue is True, deactivating writes nothing.
         If Cartovue = True Then
             Exit Sub
@@ -615,9 +615,8 @@ L3:
 
         On Error GoTo L0
 
-        ' This local ProdActe shadows the field, so the form's own ProdActe is left untouched.
-        Dim ProdActe As String
-        ProdActe = ""
+        Dim Contenu As String
+        Contenu = ""
         Dim Fichier As String
         Fichier = "My Documents\PelleTro\EnCours\CourParc.txt"
 
@@ -625,7 +624,7 @@ L3:
             ' Every row needs at least ten subitems. A shorter row raises an error, and the
             ' handler closes the form without saving.
             For j = 0 To 9
-                Message1 = ListCourParc.Items(i).SubItems(j).Text
+                Champ = ListCourParc.Items(i).SubItems(j).Text
                 ' Widths are 5, 3, 3, 40, 6, 6, 4, 40, 40 and 5, giving 161 characters per row
                 ' with separators. Longer values are kept at full length.
                 Select Case j
@@ -641,19 +640,19 @@ L3:
                         TailleMot = 4
                 End Select
 
-                While Len(Message1) < TailleMot
-                    Message1 = Message1 & " "
+                While Len(Champ) < TailleMot
+                    Champ = Champ & " "
                 End While
-                ProdActe = ProdActe & Message1 & "|"
+                Contenu = Contenu & Champ & "|"
             Next
             ' Drops the trailing separator before ending the row.
-            TailleMot = Len(ProdActe) - 1
-            ProdActe = Mid(ProdActe, 1, TailleMot) & vbNewLine
+            TailleMot = Len(Contenu) - 1
+            Contenu = Mid(Contenu, 1, TailleMot) & vbNewLine
         Next
         ' Append is False, so the file holds only the rows listed now. With no rows, only an empty
         ' line is written.
         Using objFichier As New System.IO.StreamWriter(Fichier, False, System.Text.Encoding.UTF8)
-            objFichier.WriteLine(ProdActe)
+            objFichier.WriteLine(Contenu)
             objFichier.Close()
         End Using
         Exit Sub

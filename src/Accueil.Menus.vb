@@ -35,8 +35,8 @@ Partial Public Class Accueil
         indice = ListHisto.SelectedIndices(0)
         Dim ligneListe As String
         ligneListe = Trim(ListHisto.Items(indice).SubItems(3).Text)
-        Dim ligneDateListe As Integer
-        ligneDateListe = Val(ListHisto.Items(indice).SubItems(5).Text)
+        Dim NoInterListe As Integer
+        NoInterListe = Val(ListHisto.Items(indice).SubItems(5).Text)
 
         'détection de l'historique ou histo 200 : en cours
 
@@ -95,7 +95,7 @@ Partial Public Class Accueil
                     ' record start. The first 5 characters are the key matched against column 5 of
                     ' the list, and a non-matching record moves on to the next CR.
                     c = NumChampHis - 218
-                    If Val(Mid(DebutNumChamp, c, 5)) <> ligneDateListe Then GoTo suit
+                    If Val(Mid(DebutNumChamp, c, 5)) <> NoInterListe Then GoTo suit
                     TextConsDate.Text = Trim(Mid(DebutNumChamp, c + 6, 10))
                     TextConsParc.Text = Mid(DebutNumChamp, c + 23, 40)
                     TextConsIntit.Text = Mid(DebutNumChamp, c + 64, 40)
@@ -124,7 +124,7 @@ Partial Public Class Accueil
                     ' Semis records are 342 characters before their carriage return. Every offset
                     ' below counts from the record start c.
                     c = NumChampHis - 342
-                    If Val(Mid(DebutNumChamp, c, 5)) <> ligneDateListe Then GoTo suit
+                    If Val(Mid(DebutNumChamp, c, 5)) <> NoInterListe Then GoTo suit
                     PanelConsNPK.Visible = False
                     PanelConsNPK.SendToBack()
                     PanelConsTemps.Visible = False
@@ -158,7 +158,7 @@ Partial Public Class Accueil
                     ' Engrais records are 247 characters before their carriage return. N, P and K
                     ' are 5 characters each.
                     c = NumChampHis - 247
-                    If Val(Mid(DebutNumChamp, c, 5)) <> ligneDateListe Then GoTo suit
+                    If Val(Mid(DebutNumChamp, c, 5)) <> NoInterListe Then GoTo suit
                     PanelConsSem.Visible = False
 
                     PanelConsTemps.Visible = False
@@ -187,7 +187,7 @@ Partial Public Class Accueil
                 ElseIf ligneListe = "Fongicides" Or ligneListe = "Herbicides" Or ligneListe = "Insecticides" Or ligneListe = "Divers" Or ligneListe = "Irrigation" Then
                     ' The four treatment types and Irrigation share one 229-character layout.
                     c = NumChampHis - 229
-                    If Val(Mid(DebutNumChamp, c, 5)) <> ligneDateListe Then GoTo suit
+                    If Val(Mid(DebutNumChamp, c, 5)) <> NoInterListe Then GoTo suit
                     PanelConsNPK.Visible = False
                     PanelConsSem.Visible = False
                     PanelConsTemps.Visible = False
@@ -208,7 +208,7 @@ Partial Public Class Accueil
                     ' Recolte records are 249 characters. The title field here is 60 characters
                     ' wide, not 40, so every later offset is 20 further on.
                     c = NumChampHis - 249
-                    If Val(Mid(DebutNumChamp, c, 5)) <> ligneDateListe Then GoTo suit
+                    If Val(Mid(DebutNumChamp, c, 5)) <> NoInterListe Then GoTo suit
                     PanelConsNPK.Visible = False
                     PanelConsSem.Visible = False
                     PanelConsTemps.Visible = False

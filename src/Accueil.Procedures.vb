@@ -118,16 +118,16 @@ Partial Public Class Accueil
         ' or missing file raises an error here, and the handler leaves ListParc empty.
         Dim ContenuPrefixe As String = Mid(ContenuParcAssol, 2, Len(ContenuParcAssol) - 2)
 
-        Dim Iden As String
+        Dim NumPar As String
+        Dim Registre As String
+        Dim NumIlot As String
+        Dim SurfCad As String
+        Dim SurfPAC As String
         Dim Annee As String
-        Dim [Type] As String
-        Dim TotalHa As String
-        Dim AssolHa As String
-        Dim NbAssol As String
-        Dim Assol As String
-        Dim Campa2 As String
-        Dim ImageParc As String
-        Dim Comment2 As String
+        Dim NomPar As String
+        Dim Culture As String
+        Dim NumPlan As String
+        Dim Famille As String
         Dim Item As ListViewItem
         For S = 1 To Len(ContenuPrefixe)
             If Asc(Mid(ContenuPrefixe, S, 1)) = 13 Then ' Marqueur de fin d'enregistrement dans le fichier (Sauvegarde)
@@ -138,39 +138,39 @@ Partial Public Class Accueil
                 C = S - 161
                 Item = New ListViewItem
                 ' Fields are fixed width with one separator character between them. The last
-                ' field, ImageParc, ends at C + 160, which is the character just before the CR.
-                Iden = Trim(Mid(ContenuPrefixe, C, 5))
-                Annee = Mid(ContenuPrefixe, C + 6, 3)
-                [Type] = Mid(ContenuPrefixe, C + 10, 3)
-                Assol = Mid(ContenuPrefixe, C + 14, 40)
-                TotalHa = Mid(ContenuPrefixe, C + 55, 6)
-                AssolHa = Mid(ContenuPrefixe, C + 62, 6)
-                NbAssol = Mid(ContenuPrefixe, C + 69, 4)
+                ' field, NumPlan, ends at C + 160, which is the character just before the CR.
+                NumPar = Trim(Mid(ContenuPrefixe, C, 5))
+                Registre = Mid(ContenuPrefixe, C + 6, 3)
+                NumIlot = Mid(ContenuPrefixe, C + 10, 3)
+                NomPar = Mid(ContenuPrefixe, C + 14, 40)
+                SurfCad = Mid(ContenuPrefixe, C + 55, 6)
+                SurfPAC = Mid(ContenuPrefixe, C + 62, 6)
+                Annee = Mid(ContenuPrefixe, C + 69, 4)
                 ' Only rows whose four-character field matches Campagne are listed. Val gives 0
                 ' for a blank field, so such rows show only when Campagne is 0.
-                If Val(NbAssol) <> Campagne Then
+                If Val(Annee) <> Campagne Then
                     Continue For
                 End If
-                Campa2 = Mid(ContenuPrefixe, C + 74, 40)
-                Comment2 = Mid(ContenuPrefixe, C + 115, 40)
-                ImageParc = Mid(ContenuPrefixe, C + 156, 5)
+                Culture = Mid(ContenuPrefixe, C + 74, 40)
+                Famille = Mid(ContenuPrefixe, C + 115, 40)
+                NumPlan = Mid(ContenuPrefixe, C + 156, 5)
 
                 ' A blank or non-numeric identifier gives Val = 0, and that row is dropped.
-                If Val(Iden) <> 0 Then
-                    Item.Text = Iden
-                    Item.SubItems.Add(Annee)
-                    Item.SubItems.Add([Type])
-                    Item.SubItems.Add(Trim(Assol))
+                If Val(NumPar) <> 0 Then
+                    Item.Text = NumPar
+                    Item.SubItems.Add(Registre)
+                    Item.SubItems.Add(NumIlot)
+                    Item.SubItems.Add(Trim(NomPar))
                     ' Val stops reading at the comma, so a comma becomes a dot: "12,50" becomes
                     ' "12.50" and "0,75" becomes "0.75".
-                    If InStr(TotalHa, ",") > 0 Then TotalHa = Replace(TotalHa, ",", ".")
-                    Item.SubItems.Add(Trim(TotalHa))
-                    If InStr(AssolHa, ",") > 0 Then AssolHa = Replace(AssolHa, ",", ".")
-                    Item.SubItems.Add(Trim(AssolHa))
-                    Item.SubItems.Add(NbAssol)
-                    Item.SubItems.Add(Trim(Campa2))
-                    Item.SubItems.Add(Trim(Comment2))
-                    Item.SubItems.Add(Trim(ImageParc))
+                    If InStr(SurfCad, ",") > 0 Then SurfCad = Replace(SurfCad, ",", ".")
+                    Item.SubItems.Add(Trim(SurfCad))
+                    If InStr(SurfPAC, ",") > 0 Then SurfPAC = Replace(SurfPAC, ",", ".")
+                    Item.SubItems.Add(Trim(SurfPAC))
+                    Item.SubItems.Add(Annee)
+                    Item.SubItems.Add(Trim(Culture))
+                    Item.SubItems.Add(Trim(Famille))
+                    Item.SubItems.Add(Trim(NumPlan))
                     ListParc.Items.Add(Item)
                 End If
             End If

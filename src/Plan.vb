@@ -82,16 +82,16 @@ Public Class Plan
         Dim Repertoires As New IO.DirectoryInfo("My Documents\PelleTro\ImText\")
         Dim Fichiers() As IO.FileInfo = Repertoires.GetFiles()
         Dim Fichier As IO.FileInfo
-        Dim Ami As Graphics = DataGrid2.CreateGraphics()
+        Dim Graphique As Graphics = DataGrid2.CreateGraphics()
         Dim Cle As Object
         Dim Fichier3, Ligne, Lig1, Lig2 As String
-        Dim Ami2 As New Bitmap(AdresseImage)
+        Dim ImagePlan As New Bitmap(AdresseImage)
         ' DataGrid2 takes the image's size so that the whole map can be drawn on it. The form
         ' scrolls through AutoScroll.
-        DataGrid2.Size = Ami2.Size
-        Ami.DrawImage(Ami2, 0, 20)
-        Ami2.Dispose()
-        Ami.Dispose()
+        DataGrid2.Size = ImagePlan.Size
+        Graphique.DrawImage(ImagePlan, 0, 20)
+        ImagePlan.Dispose()
+        Graphique.Dispose()
         For Each Fichier In Fichiers
             Fichier2 = "\My Documents\PelleTro\" & (Fichier.Name)
             ' Only ImText files whose name begins with the image file's name are kept. For an
@@ -158,7 +158,7 @@ Public Class Plan
     End Function
     Private Function DessinTracer()
         On Error Resume Next
-        Dim Ami As Graphics = DataGrid2.CreateGraphics()
+        Dim Graphique As Graphics = DataGrid2.CreateGraphics()
         Dim P As New Pen(Color.Red, 3)
         Dim Lig, Col As Integer
 
@@ -172,7 +172,7 @@ Public Class Plan
                     Exit For
                 End If
                 If Col > 1 Then
-                    Ami.DrawLine(P, APosX(Lig, Col), APosY(Lig, Col),
+                    Graphique.DrawLine(P, APosX(Lig, Col), APosY(Lig, Col),
                         APosX(Lig, Col - 1), APosY(Lig, Col - 1))
                 End If
 
@@ -275,7 +275,7 @@ Public Class Plan
                     Pos25, Pos26, Pos27, Pos28, Pos29, Pos30, Pos31, Pos32, Pos33, Pos34, Pos35, Pos36, Pos37, Pos38,
                     Pos39, Pos40, Pos41, Pos42, Pos43, Pos44, Pos45, Pos46, Pos47, Pos48, Pos49}
                 ReDim Preserve MesPoints(Math.Min(Col, 50) - 2)
-                Ami.FillPolygon(Brosse, MesPoints)
+                Graphique.FillPolygon(Brosse, MesPoints)
                 Brosse.Dispose()
             End If
             ' Paint calls this method on every redraw. Pass limits the parcel buttons and their
@@ -313,7 +313,7 @@ Public Class Plan
 
                 If Col > 1 Then
 
-                    Ami.DrawLine(P, PosX(Col), PosY(Col),
+                    Graphique.DrawLine(P, PosX(Col), PosY(Col),
                         PosX(Col - 1), PosY(Col - 1))
                 End If
 
@@ -404,13 +404,13 @@ Public Class Plan
                     Pos25, Pos26, Pos27, Pos28, Pos29, Pos30, Pos31, Pos32, Pos33, Pos34, Pos35, Pos36, Pos37, Pos38,
                     Pos39, Pos40, Pos41, Pos42, Pos43, Pos44, Pos45, Pos46, Pos47, Pos48, Pos49}
 
-                Ami.FillPolygon(Brosse, MesPoints)
+                Graphique.FillPolygon(Brosse, MesPoints)
                 Brosse.Dispose()
             End If
 
         End If
         P.Dispose()
-        Ami.Dispose()
+        Graphique.Dispose()
 
     End Function
     ''' <summary>
@@ -523,42 +523,40 @@ L2:
         Fic2.Close()
         ' After trimming, the text loses its first and last characters before parsing.
         Texte = Mid(Texte, 2, Len((Texte)) - 2)
-        ' Each record is the 161 characters before a carriage return: XNoParc (5), XCode (3),
-        ' XCulture (3), XNom (40), XSAU (6), XSAUE (6), XCampagne (4), XCodeExploitant (40),
-        ' XNomExploitant (40) and XTypeParc (5), with one separator between fields. Only records
+        ' Each record is the 161 characters before a carriage return: XNoParc (5), XRegistre (3),
+        ' XNoIlot (3), XNom (40), XSAU (6), XSAUE (6), XCampagne (4), XCulture (40),
+        ' XFamille (40) and XNoPlan (5), with one separator between fields. Only records
         ' whose season equals Campagne are kept.
         For Longueur = 1 To Len((Texte))
             If Asc(Mid(Texte, Longueur, 1)) = 13 Then
                 NoCaract = Longueur - 161
                 Dim XNoParc As String
-                Dim XCode As String
-                Dim XCulture As String
+                Dim XRegistre As String
+                Dim XNoIlot As String
                 Dim XNom As String
                 Dim XSAU As String
                 Dim XSAUE As String
                 Dim XCampagne As String
-                Dim XCodeExploitant As String
-                Dim XNomExploitant As String
-                Dim XColSem As String
-                Dim XSemence As String
+                Dim XCulture As String
+                Dim XFamille As String
                 Dim item1 As New ListViewItem
-                Dim XTypeParc As String
+                Dim XNoPlan As String
                 XNoParc = Trim(Mid(Texte, NoCaract, 5))
-                XCode = Mid(Texte, NoCaract + 6, 3)
-                XCulture = Mid(Texte, NoCaract + 10, 3)
+                XRegistre = Mid(Texte, NoCaract + 6, 3)
+                XNoIlot = Mid(Texte, NoCaract + 10, 3)
                 XNom = Mid(Texte, NoCaract + 14, 40)
                 XSAU = Mid(Texte, NoCaract + 55, 6)
                 XSAUE = Mid(Texte, NoCaract + 62, 6)
                 XCampagne = Mid(Texte, NoCaract + 69, 4)
                 If Val(XCampagne) <> Campagne Then Continue For
-                XCodeExploitant = Mid(Texte, NoCaract + 74, 40)
-                XNomExploitant = Mid(Texte, NoCaract + 115, 40)
-                XTypeParc = Mid(Texte, NoCaract + 156, 5)
+                XCulture = Mid(Texte, NoCaract + 74, 40)
+                XFamille = Mid(Texte, NoCaract + 115, 40)
+                XNoPlan = Mid(Texte, NoCaract + 156, 5)
                 ' Nothing compares as 0 here, so a parcel number that reads as 0 is skipped.
                 If Val(XNoParc) <> Nothing Then
                     item1.Text = XNoParc
-                    item1.SubItems.Add(XCode)
-                    item1.SubItems.Add(XCulture)
+                    item1.SubItems.Add(XRegistre)
+                    item1.SubItems.Add(XNoIlot)
                     item1.SubItems.Add(Trim(XNom))
                     ' Val stops at a comma, so "12,50" would total as 12 and "0,75" as 0. The
                     ' comma becomes a point here so that AjoutListCourParc can add the areas with Val.
@@ -571,12 +569,12 @@ L2:
                     End If
                     item1.SubItems.Add(Trim(XSAUE))
                     item1.SubItems.Add(XCampagne)
-                    item1.SubItems.Add(Trim(XCodeExploitant))
-                    item1.SubItems.Add(Trim(XNomExploitant))
+                    item1.SubItems.Add(Trim(XCulture))
+                    item1.SubItems.Add(Trim(XFamille))
 
                     ' AjoutListCourParc relies on this sub-item order: 0 is the number, 4 is SAU,
-                    ' 5 is SAUE and 9 is the parcel type.
-                    item1.SubItems.Add(Trim(XTypeParc))
+                    ' 5 is SAUE and 9 is the plan.
+                    item1.SubItems.Add(Trim(XNoPlan))
                     Accueil.ListParc.Items.Add(item1)
                 End If
             End If
@@ -653,9 +651,9 @@ L0:
         ' An image that cannot be read, as when none was chosen, leaves the grid without a map.
         ' The bitmap is released once drawn, which frees the image file.
         On Error Resume Next
-        Dim Ami2 As New Bitmap(AdresseImage)
-        e.Graphics.DrawImage(Ami2, 0, 20)
-        Ami2.Dispose()
+        Dim ImagePlan As New Bitmap(AdresseImage)
+        e.Graphics.DrawImage(ImagePlan, 0, 20)
+        ImagePlan.Dispose()
         DessinTracer()
     End Sub
     Private Sub Button2Close_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2Close.Click
