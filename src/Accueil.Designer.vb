@@ -46,7 +46,7 @@ Partial Class Accueil
     Friend WithEvents MenuItem2 As System.Windows.Forms.MenuItem
     Friend WithEvents MenuConsHistoGen As System.Windows.Forms.MenuItem
     Friend WithEvents PanelEnr As System.Windows.Forms.Panel
-    Friend WithEvents TexEnrtNoProd As System.Windows.Forms.TextBox
+    Friend WithEvents TextEnrNoProd As System.Windows.Forms.TextBox
     Friend WithEvents ButtonAnnulEnrProd As System.Windows.Forms.Button
     Friend WithEvents ButtonEnr As System.Windows.Forms.Button
     Friend WithEvents Label3 As System.Windows.Forms.Label

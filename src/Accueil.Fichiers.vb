@@ -223,7 +223,7 @@ Partial Public Class Accueil
         Obtours = Xtours
 
 
-        Produit = TexEnrtNoProd.Text
+        Produit = TextEnrNoProd.Text
         While Len(Produit) < 5
             Produit = Produit & " "
         End While

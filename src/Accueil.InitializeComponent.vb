@@ -95,7 +95,7 @@ Partial Public Class Accueil
         Me.Label9 = New System.Windows.Forms.Label
         Me.TextEnrHa = New System.Windows.Forms.TextBox
         Me.Label5 = New System.Windows.Forms.Label
-        Me.TexEnrtNoProd = New System.Windows.Forms.TextBox
+        Me.TextEnrNoProd = New System.Windows.Forms.TextBox
         Me.ButtonAnnulEnrProd = New System.Windows.Forms.Button
         Me.ButtonEnr = New System.Windows.Forms.Button
         Me.Label3 = New System.Windows.Forms.Label
@@ -679,7 +679,7 @@ Partial Public Class Accueil
         Me.PanelEnr.Controls.Add(Me.PanelEnrNPK)
         Me.PanelEnr.Controls.Add(Me.TextEnrHa)
         Me.PanelEnr.Controls.Add(Me.Label5)
-        Me.PanelEnr.Controls.Add(Me.TexEnrtNoProd)
+        Me.PanelEnr.Controls.Add(Me.TextEnrNoProd)
         Me.PanelEnr.Controls.Add(Me.ButtonAnnulEnrProd)
         Me.PanelEnr.Controls.Add(Me.ButtonEnr)
         Me.PanelEnr.Controls.Add(Me.Label3)
@@ -785,13 +785,13 @@ Partial Public Class Accueil
         Me.Label5.Size = New System.Drawing.Size(24, 15)
         Me.Label5.Text = "Ha:"
         '
-        'TexEnrtNoProd
+        'TextEnrNoProd
         '
-        Me.TexEnrtNoProd.Location = New System.Drawing.Point(193, 133)
-        Me.TexEnrtNoProd.Name = "TexEnrtNoProd"
-        Me.TexEnrtNoProd.Size = New System.Drawing.Size(42, 21)
-        Me.TexEnrtNoProd.TabIndex = 39
-        Me.TexEnrtNoProd.Visible = False
+        Me.TextEnrNoProd.Location = New System.Drawing.Point(193, 133)
+        Me.TextEnrNoProd.Name = "TextEnrNoProd"
+        Me.TextEnrNoProd.Size = New System.Drawing.Size(42, 21)
+        Me.TextEnrNoProd.TabIndex = 39
+        Me.TextEnrNoProd.Visible = False
         '
         'ButtonAnnulEnrProd
         '

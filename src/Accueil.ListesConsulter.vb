@@ -104,7 +104,7 @@ L1:
             TextEnrHa.Enabled = False
         End If
 
-        TexEnrtNoProd.Text = Format(ListProduit.Items(ix).SubItems(0).Text, "000")
+        TextEnrNoProd.Text = Format(ListProduit.Items(ix).SubItems(0).Text, "000")
         ButtonAnnulEnrProd.Text = ListProduit.Items(ix).SubItems(3).Text
         TextEnrQteHa.Text = ListProduit.Items(ix).SubItems(4).Text
         TextEnrQteTot.Text = ""

@@ -58,7 +58,7 @@ Public Class FertilPlan
                 .TextEnrHa.Text = .TextTotSAU.Text
             End If
             .TextEnrHa.Enabled = (.ListCourParc.Items.Count = 1)
-            .TexEnrtNoProd.Text = Ligne.Text
+            .TextEnrNoProd.Text = Ligne.Text
             .ButtonAnnulEnrProd.Text = Produit
             .TextEnrQteHa.Text = Ligne.SubItems(2).Text
             .TextEnrQteTot.Text = Replace(Format(Val(Ligne.SubItems(2).Text) * Val(.TextEnrHa.Text), "####0.00"), ",", ".")

@@ -17,7 +17,7 @@ Public Class FertilPlanTests
             Assert.True(Accueil.PanelEnr.Visible)
             Assert.True(Accueil.PanelEnrNPK.Visible)
             Assert.Equal({"002", "Engrais 15-15-15", "20.75", "200.00", "4150.00", "30", "30", "30", "Fond"},
-                         {Accueil.TexEnrtNoProd.Text, Accueil.ButtonAnnulEnrProd.Text, Accueil.TextEnrHa.Text, Accueil.TextEnrQteHa.Text, Accueil.TextEnrQteTot.Text,
+                         {Accueil.TextEnrNoProd.Text, Accueil.ButtonAnnulEnrProd.Text, Accueil.TextEnrHa.Text, Accueil.TextEnrQteHa.Text, Accueil.TextEnrQteTot.Text,
                           Accueil.TextEnrN.Text, Accueil.TextEnrP.Text, Accueil.TextEnrK.Text, Accueil.TextEnrObs.Text})
             Accueil.ButtonEnr.PerformClick()
 
