@@ -472,18 +472,18 @@ Erreur:
                     End If
                     ' This replaces the total set above with one based on the area chosen by the
                     ' divisor.
-                    TextEnrQteTot.Text = Format(Val(TextEnrQteHa.Text) * Convert.ToDouble(SAT), "####0.00")
+                    TextEnrQteTot.Text = Format(Val(TextEnrQteHa.Text) * SAT, "####0.00")
                     TextEnrQteTot.Text = Replace(TextEnrQteTot.Text, ",", ".")
                     If BaseN > 0 Then
                         ' Fix truncates. For example, base 15 × 200 per ha / 100 gives 30 units;
                         ' base 5 × 30 per ha / 1 gives 150.
-                        TextEnrN.Text = Fix(Convert.ToDouble(BaseN) * Val(TextEnrQteHa.Text) / Diviseur)
+                        TextEnrN.Text = Fix(BaseN * Val(TextEnrQteHa.Text) / Diviseur)
                     End If
                     If BaseP > 0 Then
-                        TextEnrP.Text = Fix(Convert.ToDouble(BaseP) * Val(TextEnrQteHa.Text) / Diviseur)
+                        TextEnrP.Text = Fix(BaseP * Val(TextEnrQteHa.Text) / Diviseur)
                     End If
                     If BaseK > 0 Then
-                        TextEnrK.Text = Fix(Convert.ToDouble(BaseK) * Val(TextEnrQteHa.Text) / Diviseur)
+                        TextEnrK.Text = Fix(BaseK * Val(TextEnrQteHa.Text) / Diviseur)
                     End If
                 End If
             End If
@@ -579,16 +579,16 @@ Erreur:
                     End If
                     ' This is the inverse of the per-hectare case, using the same divisor rule and
                     ' area choice, so both boxes stay consistent.
-                    TextEnrQteHa.Text = Format(Val(TextEnrQteTot.Text) / Convert.ToDouble(SAT), "####0.00")
+                    TextEnrQteHa.Text = Format(Val(TextEnrQteTot.Text) / SAT, "####0.00")
                     TextEnrQteHa.Text = Replace(TextEnrQteHa.Text, ",", ".")
                     If BaseN > 0 Then
-                        TextEnrN.Text = Fix(Convert.ToDouble(BaseN) * Val(TextEnrQteHa.Text) / Diviseur)
+                        TextEnrN.Text = Fix(BaseN * Val(TextEnrQteHa.Text) / Diviseur)
                     End If
                     If BaseP > 0 Then
-                        TextEnrP.Text = Fix(Convert.ToDouble(BaseP) * Val(TextEnrQteHa.Text) / Diviseur)
+                        TextEnrP.Text = Fix(BaseP * Val(TextEnrQteHa.Text) / Diviseur)
                     End If
                     If BaseK > 0 Then
-                        TextEnrK.Text = Fix(Convert.ToDouble(BaseK) * Val(TextEnrQteHa.Text) / Diviseur)
+                        TextEnrK.Text = Fix(BaseK * Val(TextEnrQteHa.Text) / Diviseur)
                     End If
                 End If
             End If

@@ -30,9 +30,7 @@ Partial Public Class Accueil
         ColumnHeader47.Width = 0
         ColumnHeader48.Width = 400
 
-        Dim fileReader As String
-        fileReader = NomFichierProp
-        Dim sr As StreamReader = New StreamReader(fileReader, System.Text.Encoding.Default)
+        Dim sr As StreamReader = New StreamReader(NomFichierProp, System.Text.Encoding.Default)
         StrTransit = sr.ReadToEnd()
         StrTransit = Trim(StrTransit)
         sr.Close()
@@ -200,9 +198,7 @@ Partial Public Class Accueil
 
         'Récupération du nombre de lignes du fichiers pour Obtours
         Chemin = "My Documents\PelleTro\EnCours\" & Trim(ProdActe) & ".txt"
-        Dim fileReader As String
-        fileReader = Chemin
-        Dim sr As StreamReader = New StreamReader(fileReader, System.Text.Encoding.Default)
+        Dim sr As StreamReader = New StreamReader(Chemin, System.Text.Encoding.Default)
         StrTransit = sr.ReadToEnd()
         StrTransit = Trim(StrTransit)
         sr.Close()
@@ -289,10 +285,6 @@ Partial Public Class Accueil
 
             Else
                 QteTotale = Trim(TextEnrQteTot.Text)
-
-                Dim tTransit, tTransit1 As String
-                tTransit = Mid(QteTotale, 1, 2)
-                tTransit1 = Mid(QteTotale, 4, 2)
 
             End If
 
@@ -478,10 +470,7 @@ L1:
         End If
 
         On Error GoTo L2
-        Dim NomFichier As String
-        NomFichier = Fichier
-        Dim MonChemin As System.String = NomFichier
-        Dim sr As StreamReader = New StreamReader(MonChemin, System.Text.Encoding.Default)
+        Dim sr As StreamReader = New StreamReader(Fichier, System.Text.Encoding.Default)
         Dim StrTransit As String
         StrTransit = sr.ReadToEnd()
         StrTransit = Trim(StrTransit)

@@ -50,11 +50,9 @@ Partial Public Class Accueil
             nomHisto = "My Documents\PelleTro\Histo\Histo" & ligneListe & ".txt"
         End If
 
-        Dim NomFichierHisto As String
-        NomFichierHisto = nomHisto
         Dim fichierHisto As System.IO.StreamReader
         Dim NumChampHis As Integer
-        fichierHisto = New System.IO.StreamReader(NomFichierHisto, System.Text.Encoding.Default)
+        fichierHisto = New System.IO.StreamReader(nomHisto, System.Text.Encoding.Default)
         ligne = fichierHisto.ReadToEnd()
         ligne = Trim(ligne)
         fichierHisto.Close()

@@ -180,15 +180,14 @@ Public Class Plan
 
             If Rempli(Lig) > 0 Then
                 Dim Coul As Color
-                Dim Chaine, Ligne, Lignes, NomCult As String
+                Dim Chaine, Lignes, NomCult As String
                 Dim Longueur, NoCaract As Integer
                 Dim Fic4 As String
                 Dim Fic5 As IO.StreamReader
                 Fic4 = "My Documents\PelleTro\ImText\Cultures.txt"
                 Fic5 = New IO.StreamReader(Fic4, System.Text.Encoding.Default)
                 Chaine = Fic5.ReadToEnd
-                Chaine = Trim(Chaine)
-                Lignes = Chaine
+                Lignes = Trim(Chaine)
                 Fic5.Close()
                 ' Each line of Cultures.txt ends with a carriage return (13) and is read from the
                 ' 43 characters before it: a 40-character culture name, one separator and a
@@ -215,10 +214,6 @@ Public Class Plan
                 Dim Pos25, Pos26, Pos27, Pos28, Pos29, Pos30, Pos31, Pos32, Pos33, Pos34, Pos35, Pos36 As Point
                 Dim Pos37, Pos38, Pos39, Pos40, Pos41, Pos42, Pos43, Pos44, Pos45, Pos46, Pos47, Pos48 As Point
                 Dim Pos49 As Point
-                Dim Ligne1, Ligne2, Ligne3 As String
-                Dim Fic1 As String
-                Dim Fic2 As IO.StreamReader
-                Dim NoCaract1, Longueur1 As Integer
                 Pos1 = New Point(APosX(Lig, 1), APosY(Lig, 1))
                 Pos2 = New Point(APosX(Lig, 2), APosY(Lig, 2))
                 Pos3 = New Point(APosX(Lig, 3), APosY(Lig, 3))
@@ -320,15 +315,14 @@ Public Class Plan
             Next Col
             If RempliEnCours = 2 Then
                 Dim Coul As Color
-                Dim Chaine, Ligne, Lignes, NomCult As String
+                Dim Chaine, Lignes, NomCult As String
                 Dim Longueur, NoCaract As Integer
                 Dim Fic4 As String
                 Dim Fic5 As IO.StreamReader
                 Fic4 = "My Documents\PelleTro\ImText\Cultures.txt"
                 Fic5 = New IO.StreamReader(Fic4, System.Text.Encoding.Default)
                 Chaine = Fic5.ReadToEnd
-                Chaine = Trim(Chaine)
-                Lignes = Chaine
+                Lignes = Trim(Chaine)
                 Fic5.Close()
                 For Longueur = 1 To Len(Lignes)
                     If Asc(Mid(Lignes, Longueur, 1)) = 13 Then
