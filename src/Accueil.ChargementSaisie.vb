@@ -48,10 +48,10 @@ Partial Public Class Accueil
             End Using
 
             Call Initialisation()
-            Strb = "Le logiciel a été initialisé" + Chr(13) _
-            + "Quittez maintenant le programme" + Chr(13) _
-            + "et mettez le Pocket PC en synchronisation" + Chr(13) _
-            + "avec le PC de bureau." + Chr(13) + Chr(13) _
+            Strb = "Le logiciel a été initialisé" + vbCr _
+            + "Quittez maintenant le programme" + vbCr _
+            + "et mettez le Pocket PC en synchronisation" + vbCr _
+            + "avec le PC de bureau." + vbCr + vbCr _
             + "Lancez CulturesPAC et choisissez" _
             + "Outils -> Pocket PC -> Transferts depuis Bureau vers Pocket"
 

@@ -513,7 +513,7 @@ Erreur:
             If Val(ListCourParc.Items(I_Parc).SubItems(9).Text) > 0 Then
 
                 If PlanEnCoursEFA > 0 And Val(ListCourParc.Items(I_Parc).SubItems(9).Text) <> PlanEnCoursEFA Then
-                    MessageBox.Show("Plusieurs Plans sont enregistrés pour les parcelles sélectionnées" & Chr(13) & Chr(10) & "Vous devez modifiez la liste des Parcelles en cours", "Plan de fertilisation", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
+                    MessageBox.Show("Plusieurs Plans sont enregistrés pour les parcelles sélectionnées" & vbCrLf & "Vous devez modifiez la liste des Parcelles en cours", "Plan de fertilisation", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
                     Exit Sub
                 Else
                     PlanEnCoursEFA = Val(ListCourParc.Items(I_Parc).SubItems(9).Text)
