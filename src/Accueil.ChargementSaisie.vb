@@ -3,10 +3,6 @@ Imports System.IO
 Partial Public Class Accueil
     Inherits System.Windows.Forms.Form
 
-#Region " Déclaration des variables "
-
-#End Region
-
 #Region " Initialisations "
 
     Private Sub Accueil_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -1,11 +1,6 @@
 Partial Public Class Accueil
     Inherits System.Windows.Forms.Form
 
-#Region " Windows Form Designer generated code "
-
-#End Region
-
-
     Private Sub MenuRotation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuRotation.Click
         ' Toggles between 0 and 90 degrees; any other current orientation, such as 180 or 270, is
         ' reset to 0.

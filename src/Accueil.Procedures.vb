@@ -8,7 +8,6 @@ Imports Microsoft.WindowsCE.Forms
 Partial Public Class Accueil
     Inherits System.Windows.Forms.Form
 
-#Region "Difficulties"
     Private Function AppelPlan()
         Dim Chemin As String = "My Documents\PelleTro\EnCours\Image.txt"
         Dim MonStream As New StreamReader(Chemin, System.Text.Encoding.Default)
@@ -23,7 +22,6 @@ Partial Public Class Accueil
             Plan.ShowDialog()
         End If
     End Function
-#End Region
 
 #Region "Subs"
 
