@@ -209,67 +209,13 @@ Public Class Plan
                 Call LabelsCouleurs()
                 Coul = LabelCouleur.BackColor
                 Dim Brosse As New SolidBrush(Coul)
-                Dim Pos1, Pos2, Pos3, Pos4, Pos5, Pos6, Pos7, Pos8, Pos9, Pos10, Pos11, Pos12 As Point
-                Dim Pos13, Pos14, Pos15, Pos16, Pos17, Pos18, Pos19, Pos20, Pos21, Pos22, Pos23, Pos24 As Point
-                Dim Pos25, Pos26, Pos27, Pos28, Pos29, Pos30, Pos31, Pos32, Pos33, Pos34, Pos35, Pos36 As Point
-                Dim Pos37, Pos38, Pos39, Pos40, Pos41, Pos42, Pos43, Pos44, Pos45, Pos46, Pos47, Pos48 As Point
-                Dim Pos49 As Point
-                Pos1 = New Point(APosX(Lig, 1), APosY(Lig, 1))
-                Pos2 = New Point(APosX(Lig, 2), APosY(Lig, 2))
-                Pos3 = New Point(APosX(Lig, 3), APosY(Lig, 3))
-                Pos4 = New Point(APosX(Lig, 4), APosY(Lig, 4))
-                Pos5 = New Point(APosX(Lig, 5), APosY(Lig, 5))
-                Pos6 = New Point(APosX(Lig, 6), APosY(Lig, 6))
-                Pos7 = New Point(APosX(Lig, 7), APosY(Lig, 7))
-                Pos8 = New Point(APosX(Lig, 8), APosY(Lig, 8))
-                Pos9 = New Point(APosX(Lig, 9), APosY(Lig, 9))
-                Pos10 = New Point(APosX(Lig, 10), APosY(Lig, 10))
-                Pos11 = New Point(APosX(Lig, 11), APosY(Lig, 11))
-                Pos12 = New Point(APosX(Lig, 12), APosY(Lig, 12))
-                Pos13 = New Point(APosX(Lig, 13), APosY(Lig, 13))
-                Pos14 = New Point(APosX(Lig, 14), APosY(Lig, 14))
-                Pos15 = New Point(APosX(Lig, 15), APosY(Lig, 15))
-                Pos16 = New Point(APosX(Lig, 16), APosY(Lig, 16))
-                Pos17 = New Point(APosX(Lig, 17), APosY(Lig, 17))
-                Pos18 = New Point(APosX(Lig, 18), APosY(Lig, 18))
-                Pos19 = New Point(APosX(Lig, 19), APosY(Lig, 19))
-                Pos20 = New Point(APosX(Lig, 20), APosY(Lig, 20))
-                Pos21 = New Point(APosX(Lig, 21), APosY(Lig, 21))
-                Pos22 = New Point(APosX(Lig, 22), APosY(Lig, 22))
-                Pos23 = New Point(APosX(Lig, 23), APosY(Lig, 23))
-                Pos24 = New Point(APosX(Lig, 24), APosY(Lig, 24))
-                Pos25 = New Point(APosX(Lig, 25), APosY(Lig, 25))
-                Pos26 = New Point(APosX(Lig, 26), APosY(Lig, 26))
-                Pos27 = New Point(APosX(Lig, 27), APosY(Lig, 27))
-                Pos28 = New Point(APosX(Lig, 28), APosY(Lig, 28))
-                Pos29 = New Point(APosX(Lig, 29), APosY(Lig, 29))
-                Pos30 = New Point(APosX(Lig, 30), APosY(Lig, 30))
-                Pos31 = New Point(APosX(Lig, 31), APosY(Lig, 31))
-                Pos32 = New Point(APosX(Lig, 32), APosY(Lig, 32))
-                Pos33 = New Point(APosX(Lig, 33), APosY(Lig, 33))
-                Pos34 = New Point(APosX(Lig, 34), APosY(Lig, 34))
-                Pos35 = New Point(APosX(Lig, 35), APosY(Lig, 35))
-                Pos36 = New Point(APosX(Lig, 36), APosY(Lig, 36))
-                Pos37 = New Point(APosX(Lig, 37), APosY(Lig, 37))
-                Pos38 = New Point(APosX(Lig, 38), APosY(Lig, 38))
-                Pos39 = New Point(APosX(Lig, 39), APosY(Lig, 39))
-                Pos40 = New Point(APosX(Lig, 40), APosY(Lig, 40))
-                Pos41 = New Point(APosX(Lig, 41), APosY(Lig, 41))
-                Pos42 = New Point(APosX(Lig, 42), APosY(Lig, 42))
-                Pos43 = New Point(APosX(Lig, 43), APosY(Lig, 43))
-                Pos44 = New Point(APosX(Lig, 44), APosY(Lig, 44))
-                Pos45 = New Point(APosX(Lig, 45), APosY(Lig, 45))
-                Pos46 = New Point(APosX(Lig, 46), APosY(Lig, 46))
-                Pos47 = New Point(APosX(Lig, 47), APosY(Lig, 47))
-                Pos48 = New Point(APosX(Lig, 48), APosY(Lig, 48))
-                Pos49 = New Point(APosX(Lig, 49), APosY(Lig, 49))
                 ' The fill takes the outline's points up to its first zero (Col), at most 1 to 49.
                 ' Point 50 is drawn in the outline but left out of the fill.
-                Dim MesPoints() As Point = New Point() {Pos1, Pos2, Pos3, Pos4, Pos5, Pos6, Pos7, Pos8, Pos9, Pos10,
-                    Pos11, Pos12, Pos13, Pos14, Pos15, Pos16, Pos17, Pos18, Pos19, Pos20, Pos21, Pos22, Pos23, Pos24, 
-                    Pos25, Pos26, Pos27, Pos28, Pos29, Pos30, Pos31, Pos32, Pos33, Pos34, Pos35, Pos36, Pos37, Pos38,
-                    Pos39, Pos40, Pos41, Pos42, Pos43, Pos44, Pos45, Pos46, Pos47, Pos48, Pos49}
-                ReDim Preserve MesPoints(Math.Min(Col, 50) - 2)
+                Dim MesPoints(Math.Min(Col, 50) - 2) As Point
+                Dim NoPoint As Integer
+                For NoPoint = 1 To MesPoints.Length
+                    MesPoints(NoPoint - 1) = New Point(APosX(Lig, NoPoint), APosY(Lig, NoPoint))
+                Next NoPoint
                 Graphique.FillPolygon(Brosse, MesPoints)
                 Brosse.Dispose()
             End If
@@ -338,65 +284,11 @@ Public Class Plan
 
                 Coul = LabelCouleur.BackColor
                 Dim Brosse As New SolidBrush(Coul)
-                Dim Pos1, Pos2, Pos3, Pos4, Pos5, Pos6, Pos7, Pos8, Pos9, Pos10, Pos11, Pos12 As Point
-                Dim Pos13, Pos14, Pos15, Pos16, Pos17, Pos18, Pos19, Pos20, Pos21, Pos22, Pos23, Pos24 As Point
-                Dim Pos25, Pos26, Pos27, Pos28, Pos29, Pos30, Pos31, Pos32, Pos33, Pos34, Pos35, Pos36 As Point
-                Dim Pos37, Pos38, Pos39, Pos40, Pos41, Pos42, Pos43, Pos44, Pos45, Pos46, Pos47, Pos48 As Point
-                Dim Pos49 As Point
-                Pos1 = New Point(PosX(1), PosY(1))
-                Pos2 = New Point(PosX(2), PosY(2))
-                Pos3 = New Point(PosX(3), PosY(3))
-                Pos4 = New Point(PosX(4), PosY(4))
-                Pos5 = New Point(PosX(5), PosY(5))
-                Pos6 = New Point(PosX(6), PosY(6))
-                Pos7 = New Point(PosX(7), PosY(7))
-                Pos8 = New Point(PosX(8), PosY(8))
-                Pos9 = New Point(PosX(9), PosY(9))
-                Pos10 = New Point(PosX(10), PosY(10))
-                Pos11 = New Point(PosX(11), PosY(11))
-                Pos12 = New Point(PosX(12), PosY(12))
-                Pos13 = New Point(PosX(13), PosY(13))
-                Pos14 = New Point(PosX(14), PosY(14))
-                Pos15 = New Point(PosX(15), PosY(15))
-                Pos16 = New Point(PosX(16), PosY(16))
-                Pos17 = New Point(PosX(17), PosY(17))
-                Pos18 = New Point(PosX(18), PosY(18))
-                Pos19 = New Point(PosX(19), PosY(19))
-                Pos20 = New Point(PosX(20), PosY(20))
-                Pos21 = New Point(PosX(21), PosY(21))
-                Pos22 = New Point(PosX(22), PosY(22))
-                Pos23 = New Point(PosX(23), PosY(23))
-                Pos24 = New Point(PosX(24), PosY(24))
-                Pos25 = New Point(PosX(25), PosY(25))
-                Pos26 = New Point(PosX(26), PosY(26))
-                Pos27 = New Point(PosX(27), PosY(27))
-                Pos28 = New Point(PosX(28), PosY(28))
-                Pos29 = New Point(PosX(29), PosY(29))
-                Pos30 = New Point(PosX(30), PosY(30))
-                Pos31 = New Point(PosX(31), PosY(31))
-                Pos32 = New Point(PosX(32), PosY(32))
-                Pos33 = New Point(PosX(33), PosY(33))
-                Pos34 = New Point(PosX(34), PosY(34))
-                Pos35 = New Point(PosX(35), PosY(35))
-                Pos36 = New Point(PosX(36), PosY(36))
-                Pos37 = New Point(PosX(37), PosY(37))
-                Pos38 = New Point(PosX(38), PosY(38))
-                Pos39 = New Point(PosX(39), PosY(39))
-                Pos40 = New Point(PosX(40), PosY(40))
-                Pos41 = New Point(PosX(41), PosY(41))
-                Pos42 = New Point(PosX(42), PosY(42))
-                Pos43 = New Point(PosX(43), PosY(43))
-                Pos44 = New Point(PosX(44), PosY(44))
-                Pos45 = New Point(PosX(45), PosY(45))
-                Pos46 = New Point(PosX(46), PosY(46))
-                Pos47 = New Point(PosX(47), PosY(47))
-                Pos48 = New Point(PosX(48), PosY(48))
-                Pos49 = New Point(PosX(49), PosY(49))
-
-                Dim MesPoints() As Point = New Point() {Pos1, Pos2, Pos3, Pos4, Pos5, Pos6, Pos7, Pos8, Pos9, Pos10,
-                    Pos11, Pos12, Pos13, Pos14, Pos15, Pos16, Pos17, Pos18, Pos19, Pos20, Pos21, Pos22, Pos23, Pos24,
-                    Pos25, Pos26, Pos27, Pos28, Pos29, Pos30, Pos31, Pos32, Pos33, Pos34, Pos35, Pos36, Pos37, Pos38,
-                    Pos39, Pos40, Pos41, Pos42, Pos43, Pos44, Pos45, Pos46, Pos47, Pos48, Pos49}
+                Dim MesPoints(48) As Point
+                Dim NoPoint As Integer
+                For NoPoint = 1 To 49
+                    MesPoints(NoPoint - 1) = New Point(PosX(NoPoint), PosY(NoPoint))
+                Next NoPoint
 
                 Graphique.FillPolygon(Brosse, MesPoints)
                 Brosse.Dispose()
